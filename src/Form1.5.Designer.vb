@@ -1,0 +1,64 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TimCycleMdb As System.Windows.Forms.Timer
+    Friend WithEvents SelectionDec As System.Windows.Forms.RadioButton
+    Friend WithEvents SelectionHexa As System.Windows.Forms.RadioButton
+    Friend WithEvents OptionModbus As System.Windows.Forms.CheckBox
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents TimMonitorMdb As System.Windows.Forms.Timer
+    Friend WithEvents LabMonitor As System.Windows.Forms.Label
+    Friend WithEvents CheckBoxMonitor As System.Windows.Forms.CheckBox
+    Friend WithEvents PanelSendEvery As System.Windows.Forms.Panel
+    Friend WithEvents MsgService As System.Windows.Forms.TabPage
+    Friend WithEvents ListMS As System.Windows.Forms.ComboBox
+    Friend WithEvents Bt_SendMService As System.Windows.Forms.Button
+    Friend WithEvents GroupMS As System.Windows.Forms.GroupBox
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents TextBox12 As System.Windows.Forms.TextBox
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents MS_DataSize As System.Windows.Forms.TextBox
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents TextBox10 As System.Windows.Forms.TextBox
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents MS_Sequence As System.Windows.Forms.TextBox
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents MS_Attribut As System.Windows.Forms.TextBox
+    Friend WithEvents MS_Instance As System.Windows.Forms.TextBox
+    Friend WithEvents MS_Class As System.Windows.Forms.TextBox
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents MS_Service As System.Windows.Forms.TextBox
+    Friend WithEvents OptionNXEIC As System.Windows.Forms.RadioButton
+    Friend WithEvents OptionNX102 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents CIPPath_Size As System.Windows.Forms.TextBox
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents CIPData_Size As System.Windows.Forms.TextBox
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents LabFlecheType As System.Windows.Forms.Label
+    Friend WithEvents CIPData_Type As System.Windows.Forms.TextBox
+    Friend WithEvents CIPData_Value As System.Windows.Forms.TextBox
+    Friend WithEvents GroupCIP_CIA As System.Windows.Forms.GroupBox
+    Friend WithEvents ListTagName As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupCIP_TagName As System.Windows.Forms.GroupBox
+    Friend WithEvents LabValue As System.Windows.Forms.Label
+    Friend WithEvents LabType As System.Windows.Forms.Label
+    Friend WithEvents LabSize As System.Windows.Forms.Label
+    Friend WithEvents LabFlecheAttribut As System.Windows.Forms.Label
+    Friend WithEvents CIPQty As System.Windows.Forms.TextBox
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents LabFlecheService2 As System.Windows.Forms.Label
+    Friend WithEvents LabService2 As System.Windows.Forms.Label
+    Friend WithEvents LabFlecheAttribut2 As System.Windows.Forms.Label
+    Friend WithEvents LabFlecheClass2 As System.Windows.Forms.Label
+    Friend WithEvents LabFlecheInstance As System.Windows.Forms.Label
+    Friend WithEvents LabClass2 As System.Windows.Forms.Label
+    Friend WithEvents OptionNXCSG As System.Windows.Forms.RadioButton
+
+End Class
