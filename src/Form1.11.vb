@@ -14,8 +14,6 @@ Imports Microsoft.VisualBasic
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Property clientTCP As ComTCP.ClsClientTCP
-
     Private Function CheckCipHeader() As Boolean
         ' Reply is hex text, two chars per byte, so byte offset n starts at char 2n. For example,
         ' status at byte 8 is read from char 16.

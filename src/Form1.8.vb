@@ -355,6 +355,23 @@ Partial Public Class Form1
         Return v
     End Function
 
+    ''' <summary>Nom du caractère de contrôle d (0 à 31), par exemple "<CR>"</summary>
+    Private Function Ctrl(ByVal d As Integer) As String
+        Dim Noms() As String = {"NUL", "SOH", "STX", "ETX", "EOT", "ENQ", "ACK", "BEL", "BS", "TAB", "LF", "VT", "FF", "CR", "SO", "SI",
+                                "DLE", "DC1", "DC2", "DC3", "DC4", "NAK", "SYN", "ETB", "CAN", "EM", "SUB", "ESC", "FS", "GS", "RS", "US"}
+        If d < 0 Or d > 31 Then Return ""
+        Return "<" & Noms(d) & ">"
+    End Function
+
+    ''' <summary>Inverse l'ordre des octets d'une chaîne hexadécimale : "0A0B0C" donne "0C0B0A"</summary>
+    Private Function SwapHexBytes(ByVal chaineHex As String) As String
+        Dim v As String = String.Empty
+        For i As Integer = chaineHex.Length - 2 To 0 Step -2
+            v += chaineHex.Substring(i, 2)
+        Next
+        Return v
+    End Function
+
     Private Function arByteToNsec(ByVal B() As Byte) As String
         Dim sB As String = String.Empty
         Dim Nsec As Double

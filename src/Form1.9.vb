@@ -5,6 +5,9 @@ Imports System.Threading
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
+    Private Delegate Sub delegueAnalyse(ByVal data() As Byte)
+    Private Delegate Sub DlgTCPDataReceiveCallback(ByVal InfosClient As System.Net.IPEndPoint, ByVal Rcv() As Byte)
+
     Private Sub Analyse_reception()
         ' An empty reply is ignored and leaves ReplyOk unchanged.
         If Recv.Length = 0 Then Exit Sub
