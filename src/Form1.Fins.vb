@@ -91,4 +91,107 @@ Partial Public Class Form1
         ErFins(83).Code = "3001" : ErFins(83).msg = "Access right error: No access right"
         ErFins(84).Code = "4001" : ErFins(84).msg = "Abort: Service aborted"
     End Sub
+
+    ''' <summary>
+    ''' Sends the FINS command of ListFINS with the header boxes (and the FINS/TCP header over TCP), then
+    ''' waits for the reply (AnalyseFINSrep) or the TimeOut. The cycle timer calls it with itself as sender:
+    ''' no history and no wait cursor then.
+    ''' </summary>
+    Private Sub Bt_SendFins_Click(sender As Object, e As EventArgs) Handles Bt_SendFins.Click
+        ' The wait below pumps messages, so a tick or a click could come back here during it.
+        If SendingFINS Then Exit Sub
+        Dim cmde As String = ListFINS.Text.ToUpper
+        ' MRC + SRC at least, in even hex (ListFINS_TextChanged paints the rest red)
+        If ListFINS.ForeColor = Color.Red Or cmde.Length < 4 Then Exit Sub
+        If Not Connected Then
+            PanelStart.BackColor = Color.Red
+            Exit Sub
+        End If
+        Dim Cyclique As Boolean = sender Is TimCycleFINS
+        If Not Cyclique Then
+            Dim i As Integer
+            'Déja dans les last
+            For i = 0 To 4
+                If cmde = ListFINS.Items(i) Then Exit For
+            Next
+            If i > 4 Then
+                'Decalage des autres
+                For j As Integer = 4 To 1 Step -1
+                    ListFINS.Items(j) = ListFINS.Items(j - 1)
+                Next
+                ListFINS.Items(0) = cmde
+            End If
+        End If
+        Dim fins As String = String.Empty
+        For Each box As TextBox In {ICF, RSV, GCT, DNA, DA1, DA2, SNA, SA1, SA2, SID}
+            box.Text = ToHex("&h" & box.Text, 2)
+            fins &= box.Text
+        Next
+        fins &= cmde
+        Dim trame As String = fins
+        If SelectionTCP.Checked Then
+            ' FINS/TCP: "FINS", length (command + error code + FINS frame), command 2 (frame send), error code
+            BoxLength.Text = ToHex(CStr(8 + fins.Length \ 2), 8)
+            trame = TextBox2.Text & BoxLength.Text & TextBox3.Text & TextBox4.Text & fins
+        End If
+        Horodate()
+        Editeur.AppendText("<--: " & trame & vbCrLf)
+        If Not Cyclique Then Cursor = Cursors.WaitCursor
+        SendingFINS = True
+        TimeOut.Enabled = True
+        SendBin(TxtToarByte(trame))
+        ' Analyse_reception clears SendingFINS, TimeoutGeneral sets probleme
+        Do
+            Application.DoEvents()
+        Loop Until Not SendingFINS Or probleme
+        SendingFINS = False
+        If Not Cyclique Then Cursor = Cursors.Default
+    End Sub
+
+    Private Sub ListFINS_TextChanged(sender As Object, e As EventArgs) Handles ListFINS.TextChanged
+        Dim t As String = ListFINS.Text.ToUpper
+        If t.Length Mod 2 = 0 And FilterBinary(t) = t Then
+            ListFINS.ForeColor = Color.White
+            BoxLength.Text = ToHex(CStr(8 + 10 + t.Length \ 2), 8)
+        Else
+            ListFINS.ForeColor = Color.Red
+        End If
+    End Sub
+
+    Private Sub ListFINS_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ListFINS.KeyPress
+        Select Case e.KeyChar
+            Case "a"c To "f"c
+                e.KeyChar = UCase(e.KeyChar)
+            Case ChrW(Keys.D0) To ChrW(Keys.D9)
+            Case ChrW(Keys.A) To ChrW(Keys.F)
+            Case ChrW(Keys.Enter)
+                Bt_SendFins_Click(sender, e)
+                e.Handled = True
+            Case ChrW(Keys.Back)
+            Case Else
+                e.Handled = True
+        End Select
+    End Sub
+
+    ''' <summary>Node addresses are typed in hex; Tag and tooltip keep the decimal value.</summary>
+    Private Sub DA1_SA1_TextChanged(sender As Object, e As EventArgs) Handles DA1.TextChanged, SA1.TextChanged
+        Dim box As TextBox = sender
+        box.Tag = CStr(CInt(Val("&h" & box.Text)))
+        Tip.SetToolTip(box, box.Tag)
+    End Sub
+
+    Private Sub OptionFINSSendCycle_CheckedChanged(sender As Object, e As EventArgs) Handles OptionFINSSendCycle.CheckedChanged
+        TimCycleFINS.Interval = Math.Max(10, CInt(Val(CycleFINS.Text)))
+        TimCycleFINS.Enabled = OptionFINSSendCycle.Checked
+        If OptionFINSSendCycle.Checked And Not Connected Then PanelStart.BackColor = Color.Red
+    End Sub
+
+    Private Sub CycleFINS_TextChanged(sender As Object, e As EventArgs) Handles CycleFINS.TextChanged
+        TimCycleFINS.Interval = Math.Max(10, CInt(Val(CycleFINS.Text)))
+    End Sub
+
+    Private Sub TimCycleFINS_Tick(sender As Object, e As EventArgs) Handles TimCycleFINS.Tick
+        ' A cycle left checked sends only from its own tab, and skips while a reply is awaited.
+        If TabC.SelectedTab.Name = "FINS" And Connected And Not SendingFINS Then Bt_SendFins_Click(TimCycleFINS, e)
+    End Sub
 End Class
