@@ -4,6 +4,7 @@
 Module Program
     Sub Main()
         Terminal.Start()
+        Fins.Start()
         Console.WriteLine("Stand-in ready")
         Thread.Sleep(Timeout.Infinite)
     End Sub
@@ -50,4 +51,23 @@ Module Program
                        Loop
                    End Sub)
     End Sub
+
+    ''' <summary>Reads exactly N bytes from Flux; Nothing when the peer closes first.</summary>
+    Function Lire(Flux As NetworkStream, N As Integer) As Byte()
+        Dim Tampon(N - 1) As Byte, Lu As Integer
+        Do While Lu < N
+            Dim K As Integer = Flux.Read(Tampon, Lu, N - Lu)
+            If K = 0 Then Return Nothing
+            Lu += K
+        Loop
+        Return Tampon
+    End Function
+
+    ''' <summary>This machine's address on the way to Distant, the one its replies come from.</summary>
+    Function AdresseLocale(Distant As IPEndPoint) As IPAddress
+        Using S As New Socket(AddressFamily.InterNetwork, SocketType.Dgram, ProtocolType.Udp)
+            S.Connect(Distant)
+            Return CType(S.LocalEndPoint, IPEndPoint).Address
+        End Using
+    End Function
 End Module
