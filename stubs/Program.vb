@@ -5,6 +5,7 @@ Module Program
     Sub Main()
         Terminal.Start()
         Fins.Start()
+        Eip.Start()
         Console.WriteLine("Stand-in ready")
         Thread.Sleep(Timeout.Infinite)
     End Sub
