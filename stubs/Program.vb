@@ -6,6 +6,7 @@ Module Program
         Terminal.Start()
         Fins.Start()
         Eip.Start()
+        Modbus.Start()
         Console.WriteLine("Stand-in ready")
         Thread.Sleep(Timeout.Infinite)
     End Sub
