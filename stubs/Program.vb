@@ -7,6 +7,7 @@ Module Program
         Fins.Start()
         Eip.Start()
         Modbus.Start()
+        NetBios.Start()
         Console.WriteLine("Stand-in ready")
         Thread.Sleep(Timeout.Infinite)
     End Sub
