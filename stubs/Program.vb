@@ -8,6 +8,7 @@ Module Program
         Eip.Start()
         Modbus.Start()
         NetBios.Start()
+        MsgService.Start()
         Console.WriteLine("Stand-in ready")
         Thread.Sleep(Timeout.Infinite)
     End Sub
