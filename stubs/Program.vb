@@ -5,6 +5,10 @@ Module Program
     Sub Main()
         Terminal.Start()
         Fins.Start()
+        Eip.Start()
+        Modbus.Start()
+        NetBios.Start()
+        MsgService.Start()
         Console.WriteLine("Stand-in ready")
         Thread.Sleep(Timeout.Infinite)
     End Sub
