@@ -274,6 +274,7 @@ Public Class ClsServeurTCP
             ' The exception is kept for the timer, which raises Erreur with it and then clears it.
             ExMémoireException = ex
             IntNuméroEvenement = 10
+        Catch ex As ObjectDisposedException    ' Stop closed the listening socket as the client left
         End Try
     End Sub
     'Envoi de données :
