@@ -48,6 +48,7 @@ Partial Public Class Form1
             LocalEP = New IPEndPoint(IPAddress.Parse(ListInterface.Text), 9600)
             NoeudFINSlocal = LocalEP.Address.GetAddressBytes(3).ToString("X2")
             ClientUDP = New UdpClient
+            ClientUDP.EnableBroadcast = True
             cmd = "80000701FFFE01" & NoeudFINSlocal & "00012768"
             cmd_byte = TxtToarByte(cmd)
             'FE01 = routing in the PLC
@@ -131,6 +132,7 @@ Partial Public Class Form1
             If Browsing Then
                 ' A new client is needed because the first one was closed after discovery.
                 ClientUDP = New UdpClient
+                ClientUDP.EnableBroadcast = True
                 cmd = "630000000000000000000000000000000000000000000000"
                 cmd_byte = TxtToarByte(cmd)
                 RemoteEP = New IPEndPoint(IPAddress.Parse(SubNet & ".255"), 44818)
