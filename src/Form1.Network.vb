@@ -228,8 +228,9 @@ Partial Public Class Form1
             Dim Nom As String = ""
             For n As Integer = 0 To R(p + 10) - 1
                 Dim e As Integer = p + 11 + 18 * n
-                If n = 0 Or (R(e + 15) = 0 AndAlso (R(e + 16) And &H80) = 0) Then Nom = Encoding.ASCII.GetString(R, e, 15).Trim(" "c, ChrW(0))
-                If R(e + 15) = 0 AndAlso (R(e + 16) And &H80) = 0 Then Exit For
+                Dim Unique00 As Boolean = R(e + 15) = 0 AndAlso (R(e + 16) And &H80) = 0
+                If n = 0 Or Unique00 Then Nom = Encoding.ASCII.GetString(R, e, 15).Trim(" "c, ChrW(0))
+                If Unique00 Then Exit For
             Next
             Return Nom
         Catch ex As Exception
