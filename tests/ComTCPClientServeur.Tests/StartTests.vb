@@ -5,9 +5,24 @@ Public Class StartTests
         Try
             Assert.Equal({"Network", "CIP", "MsgService", "FINS", "Modbus", "Terminal", "Booster"},
                          F.TabC.TabPages.Cast(Of TabPage).Select(Function(p) p.Name).ToArray())
-            Assert.Equal(Com_TCP_Client_Serveur.My.MySettings.Default.Fins0, F.ListFINS.Items(0))
+            Assert.Equal("0501", F.ListFINS.Items(0))
             Assert.Equal(5, F.ListModbus.Items.Count)
             Assert.Equal(Com_TCP_Client_Serveur.My.MySettings.Default.Modbus0, F.ListModbus.Items(0))
+        Finally
+            CloseForm(F)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SettingsSurviveARestart()
+        Dim F = OpenForm()
+        SelectTab(F, "Modbus")
+        F.ListModbus.Items(1) = "010300050001"
+        CloseForm(F)
+        F = OpenForm()
+        Try
+            Assert.Equal("010300050001", F.ListModbus.Items(1))
+            Assert.Equal("0501", F.ListFINS.Items(0))
         Finally
             CloseForm(F)
         End Try
@@ -38,10 +53,10 @@ Public Class ConnectionTests
             F.SelectionClient.Checked = True
             F.BoxRemoteIP.Text = StubIP
             F.BoxRemotePort.Text = "8009"
+            F.BoxLocalPort.Text = "8009"
             F.BtStart.PerformClick()
-            Pump(1000)
+            Assert.True(WaitFor(Function() F.BoxReport.Text.Contains("ERROR"), 3000), F.BoxReport.Text)
             Assert.Equal("Start", F.BtStart.Text)
-            Assert.Contains("ERROR", F.BoxReport.Text)
         Finally
             CloseForm(F)
         End Try
@@ -54,6 +69,8 @@ Public Class ConnectionTests
             SelectTab(F, "Terminal")
             F.SelectionTCP.Checked = True
             F.SelectionServer.Checked = True
+            F.BoxRemoteIP.Text = StubIP
+            F.BoxRemotePort.Text = "8000"
             F.BoxLocalPort.Text = "8100"
             F.BtStart.PerformClick()
             Assert.True(WaitFor(Function() F.BtStart.Text = "Stop"))
