@@ -156,7 +156,7 @@ Partial Public Class Form1
                 Recv = Nothing
                 ' EndReceive also fills RemoteEP with the sender of the datagram.
                 Recv = ClientUDP.EndReceive(asr, RemoteEP) ' Récupération des données
-                TimeOut.Enabled = False
+                BeginInvoke(New MethodInvoker(Sub() TimeOut.Enabled = False)) ' timers belong to the UI thread
                 ReplyOk = True
                 Receiving = False
                 ' The analysis is posted to the UI thread and reads the Recv field there.
@@ -171,20 +171,19 @@ Partial Public Class Form1
 
     ''' <summary>Données Reçues - Envoi d'un délégué pour accepter le BeginInvoke</summary>
     Private Sub TCPdataReceived(ByVal InfosClient As System.Net.IPEndPoint, ByVal Rcv() As System.Byte) Handles clientTCP.DonnéesReçu
-        TimeOut.Enabled = False
-        ' Stopped here and re-enabled below, so the end-of-reception wait is counted from the
-        ' latest chunk.
-        TimRcv.Enabled = False
-        probleme = False
-
         ' Socket events can arrive on a worker thread. Invoke re-runs this handler on the UI
-        ' thread with the same arguments, and Return keeps the buffer code from also running on
-        ' the calling thread.
+        ' thread with the same arguments, and Return keeps the timers and the buffer code from
+        ' also running on the calling thread.
         If Editeur.InvokeRequired Then
             Dim DlgTCPDataReceive As New DlgTCPDataReceiveCallback(AddressOf TCPdataReceived)
             Invoke(DlgTCPDataReceive, New Object() {InfosClient, Rcv})
             Return
         Else
+            TimeOut.Enabled = False
+            ' Stopped here and re-enabled below, so the end-of-reception wait is counted from the
+            ' latest chunk.
+            TimRcv.Enabled = False
+            probleme = False
             ' The first chunk of a reply starts a new Recv buffer. While Receiving stays True,
             ' later chunks are appended to it instead of replacing it.
             If Not Receiving Then
@@ -243,13 +242,13 @@ Partial Public Class Form1
 
     ''' <summary>Données Reçues - Envoi d'un délégué pour accepter le BeginInvoke</summary>
     Private Sub ServerTCPReceiveData(ByVal InfosClient As System.Net.IPEndPoint, ByVal Rcv As Byte()) Handles ServeurTCP.DonnéesReçues
-        TimeOut.Enabled = False
-        probleme = False
         If Editeur.InvokeRequired Then
             Dim DlgTCPDataReceive As New DlgTCPDataReceiveCallback(AddressOf ServerTCPReceiveData)
             Invoke(DlgTCPDataReceive, New Object() {InfosClient, Rcv})
             Exit Sub
         Else
+            TimeOut.Enabled = False
+            probleme = False
             If Not Receiving Then
                 Receiving = True
                 ReDim Recv(Rcv.Length - 1)

@@ -158,6 +158,7 @@ Public Class ClsClientTCP
             Dim Client As Socket = asyncResult.AsyncState
             Client.EndSend(asyncResult)
         Catch ex As Exception
+            If FermetureEnCours Then Exit Sub
             Msg = "ERROR: " & ex.Message
             ExMémoireException = ex
             IntNuméroEvenement = 10
