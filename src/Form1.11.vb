@@ -380,9 +380,9 @@ sortie:
             Case "10"
                 Editeur.AppendText("[!]: PLC Model: " & CStr(Val("&h" & rep.substring(88, 2))) & vbCrLf)
             Case "07"
-                ' Recv(44) is the length byte of the short string.
-                Dim nl(Recv(44)) As Byte
-                Array.Copy(Recv, 44, nl, 0, nl.Count)
+                ' Recv(44) is the length byte of the short string; the name follows it.
+                Dim nl(Recv(44) - 1) As Byte
+                Array.Copy(Recv, 45, nl, 0, nl.Count)
                 Editeur.AppendText("[!]: Product Name: " & ASCII.GetString(nl) & vbCrLf)
         End Select
     End Sub
