@@ -6,6 +6,9 @@ Module Program
         Terminal.Start()
         Fins.Start()
         Eip.Start()
+        Modbus.Start()
+        NetBios.Start()
+        MsgService.Start()
         Console.WriteLine("Stand-in ready")
         Thread.Sleep(Timeout.Infinite)
     End Sub
