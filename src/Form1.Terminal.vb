@@ -73,7 +73,7 @@ Partial Public Class Form1
 
     ''' <summary>Insère le caractère de contrôle du bouton au curseur : "&lt;CR&gt;" en Ascii, "0D" en Hex</summary>
     Private Sub BtTermCtrl_Click(sender As Object, e As EventArgs) Handles BtEsc.Click, BtTab.Click, BtAck.Click, BtEnq.Click, BtEot.Click, BtEtx.Click, BtStx.Click, BtLf.Click, BtCr.Click
-        Dim d As Integer = {27, 9, 6, 5, 4, 3, 2, 10, 13}(Array.IndexOf({BtEsc, BtTab, BtAck, BtEnq, BtEot, BtEtx, BtStx, BtLf, BtCr}, sender))
+        Dim d As Integer = sender.Tag     ' code du caractère, par exemple 13 pour BtCr
         Dim c As String = If(SelectionTermBin.Checked, d.ToString("X2"), Ctrl(d))
         ' Après un clic dans la liste tout est sélectionné : le caractère s'ajoute alors après la sélection
         Dim p As Integer = ListTerm.SelectionStart + ListTerm.SelectionLength
