@@ -63,21 +63,33 @@ Partial Public Class Form1
         ListBooster.Enabled = Not BtBoost.Checked
     End Sub
 
+    ''' <summary>Réponses comptées au tick précédent de TimBooster</summary>
+    Dim BoostRespTick As Integer
+
     Private Sub BoostSend()
         ' Arrêt avant le dépassement de capacité du compteur
         If CptBoosterReq = Integer.MaxValue Then BtBoost.Checked = False : Exit Sub
         CptBoosterReq += 1
         BoostWaitResponse = True
-        TimeOut.Enabled = True
+        ' Pas de TimeOut par requête : la réception (thread du socket) arrête TimeOut, et sous Mono
+        ' un Timer modifié hors du thread de l'interface fait planter la boucle des messages.
+        ' TimBooster détecte la réponse perdue.
         SendBin(BoosterbReq)
     End Sub
 
-    ''' <summary>Compteurs rafraîchis chaque seconde; relance l'envoi après une réponse perdue (TimeOut)</summary>
+    ''' <summary>Compteurs rafraîchis chaque seconde; relance l'envoi après une réponse perdue</summary>
     Private Sub TimBooster_Tick(sender As Object, e As EventArgs) Handles TimBooster.Tick
         CptBoostReq.Text = CptBoosterReq
         CptBoostResp.Text = CptBoosterResp
         If Not Connected Then BtBoost.Checked = False
+        ' Aucune réponse depuis le tick précédent : la réponse est perdue
+        If BtBoost.Checked And BoostWaitResponse And CptBoosterResp = BoostRespTick Then
+            Horodate()
+            Editeur.AppendText("[!]: TimeOut" & vbCrLf)
+            BoostWaitResponse = False
+        End If
         If BtBoost.Checked And Not BoostWaitResponse Then BoostSend()
+        BoostRespTick = CptBoosterResp
     End Sub
 
     Private Sub AnalyseBoosterRep()
@@ -103,23 +115,21 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ListBooster_TextChanged(sender As Object, e As EventArgs) Handles ListBooster.TextChanged
-        ListBooster.ForeColor = If(HexOk(ListBooster.Text), Color.White, Color.Red)
-        If ListBooster.Text.Length Mod 2 = 0 Then BoostAscii.Text = HexToAsc(ListBooster.Text)
+        Dim Ok As Boolean = HexOk(ListBooster.Text)
+        ListBooster.ForeColor = If(Ok, Color.White, Color.Red)
+        BoostAscii.Text = If(Ok, HexToAsc(ListBooster.Text), "")
     End Sub
 
-    ''' <summary>Chiffres hexa seulement (en majuscules); Entrée lance le Teach</summary>
+    ''' <summary>Entrée lance le Teach (le texte peut être de l'ASCII que LabConvert convertit en hexa)</summary>
     Private Sub ListBooster_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ListBooster.KeyPress
         If e.KeyChar = vbCr Then
             e.Handled = True
             BtTeach_Click(sender, e)
-        ElseIf e.KeyChar >= " " And Not Uri.IsHexDigit(e.KeyChar) Then
-            e.Handled = True
         End If
-        e.KeyChar = Char.ToUpper(e.KeyChar)
     End Sub
 
     Private Sub RepBooster_TextChanged(sender As Object, e As EventArgs) Handles RepBooster.TextChanged
-        If RepBooster.Text.Length Mod 2 = 0 Then BoostRepAscii.Text = HexToAsc(RepBooster.Text)
+        BoostRepAscii.Text = If(HexOk(RepBooster.Text), HexToAsc(RepBooster.Text), "")
     End Sub
 
     ''' <summary>Un clic sur un compteur le remet à zéro</summary>

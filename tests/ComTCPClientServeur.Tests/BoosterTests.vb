@@ -84,7 +84,6 @@ Public Class BoosterTests
         Dim Peer As UdpClient = Nothing
         Try
             SelectTab(F, "Booster")
-            F.BoxTimeout.Text = "300"
             Peer = StartPeer(F, Function(N, Req) If(N = 4, Nothing, Req))
             Teach(F)
             F.BtBoost.Checked = True
