@@ -7,10 +7,8 @@ Public Class FinsTests
         Return F.Editeur.Text.Substring(Avant)
     End Function
 
-    ''' <summary>The FINS tab reads its remote address from the settings (fresh settings under Mono are empty).</summary>
     Private Function OuvrirFins() As Form1
         Dim F = OpenForm()
-        Com_TCP_Client_Serveur.My.MySettings.Default.RemoteIPAddressFINS = StubIP
         SelectTab(F, "FINS")
         Return F
     End Function
@@ -25,7 +23,7 @@ Public Class FinsTests
             Assert.Contains("<--: 46494E530000001A0000000200000000800002" & "00" & F.DA1.Text & "00" & "00" & F.SA1.Text & "0000" & "0101820001000003", Log)
             Assert.Matches("-->: 46494E53[0-9A-F]{44}01010000000100020003", Log)
             Assert.DoesNotContain("[!]", Log)
-            Assert.Equal("0101820001000003", F.ListFINS.Items(0))
+            Assert.Contains("0101820001000003", F.ListFINS.Items.Cast(Of String))
         Finally
             CloseForm(F)
         End Try

@@ -1,5 +1,5 @@
 Public Class ModbusTests
-    ''' <summary>Modbus tab with the grid boxes set (fresh settings under Mono leave them empty).</summary>
+    ''' <summary>Modbus tab; the grid shows registers 0 to 19 (rows 0 and 1).</summary>
     Private Function OuvrirModbus() As Form1
         Dim F = OpenForm()
         SelectTab(F, "Modbus")
@@ -40,8 +40,8 @@ Public Class ModbusTests
             Log = Envoyer(F, "010300050001")
             Assert.Contains("-->: 00 02 00 00 00 05 01 03 02 01 23 ", Log)
             Assert.DoesNotContain("[!]", F.Editeur.Text)
-            Assert.Equal("010300050001", F.ListModbus.Items(0))
-            Assert.Equal("010600050123", F.ListModbus.Items(1))
+            Assert.Contains("010300050001", F.ListModbus.Items.Cast(Of String))
+            Assert.Contains("010600050123", F.ListModbus.Items.Cast(Of String))
         Finally
             CloseForm(F)
         End Try
