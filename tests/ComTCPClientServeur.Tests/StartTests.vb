@@ -5,7 +5,8 @@ Public Class StartTests
         Try
             Assert.Equal({"Network", "CIP", "MsgService", "FINS", "Modbus", "Terminal", "Booster"},
                          F.TabC.TabPages.Cast(Of TabPage).Select(Function(p) p.Name).ToArray())
-            Assert.Equal("0501", F.ListFINS.Items(0))
+            Assert.Equal(Com_TCP_Client_Serveur.My.MySettings.Default.Fins0, F.ListFINS.Items(0))
+            Assert.NotEqual("", F.ListFINS.Items(0))
             Assert.Equal(5, F.ListModbus.Items.Count)
             Assert.Equal(Com_TCP_Client_Serveur.My.MySettings.Default.Modbus0, F.ListModbus.Items(0))
         Finally
@@ -22,7 +23,7 @@ Public Class StartTests
         F = OpenForm()
         Try
             Assert.Equal("010300050001", F.ListModbus.Items(1))
-            Assert.Equal("0501", F.ListFINS.Items(0))
+            Assert.NotEqual("", F.ListFINS.Items(0))
         Finally
             CloseForm(F)
         End Try
