@@ -63,33 +63,22 @@ Partial Public Class Form1
         ListBooster.Enabled = Not BtBoost.Checked
     End Sub
 
-    ''' <summary>Réponses comptées au tick précédent de TimBooster</summary>
-    Dim BoostRespTick As Integer
-
     Private Sub BoostSend()
         ' Arrêt avant le dépassement de capacité du compteur
         If CptBoosterReq = Integer.MaxValue Then BtBoost.Checked = False : Exit Sub
         CptBoosterReq += 1
         BoostWaitResponse = True
-        ' Pas de TimeOut par requête : la réception (thread du socket) arrête TimeOut, et sous Mono
-        ' un Timer modifié hors du thread de l'interface fait planter la boucle des messages.
-        ' TimBooster détecte la réponse perdue.
+        TimeOut.Enabled = True
         SendBin(BoosterbReq)
     End Sub
 
-    ''' <summary>Compteurs rafraîchis chaque seconde; relance l'envoi après une réponse perdue</summary>
+    ''' <summary>Compteurs rafraîchis chaque seconde</summary>
     Private Sub TimBooster_Tick(sender As Object, e As EventArgs) Handles TimBooster.Tick
         CptBoostReq.Text = CptBoosterReq
         CptBoostResp.Text = CptBoosterResp
         If Not Connected Then BtBoost.Checked = False
-        ' Aucune réponse depuis le tick précédent : la réponse est perdue
-        If BtBoost.Checked And BoostWaitResponse And CptBoosterResp = BoostRespTick Then
-            Horodate()
-            Editeur.AppendText("[!]: TimeOut" & vbCrLf)
-            BoostWaitResponse = False
-        End If
+        ' Relance après une réponse perdue (TimeoutGeneral a effacé BoostWaitResponse)
         If BtBoost.Checked And Not BoostWaitResponse Then BoostSend()
-        BoostRespTick = CptBoosterResp
     End Sub
 
     Private Sub AnalyseBoosterRep()

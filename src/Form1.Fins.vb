@@ -108,20 +108,7 @@ Partial Public Class Form1
             Exit Sub
         End If
         Dim Cyclique As Boolean = sender Is TimCycleFINS
-        If Not Cyclique Then
-            Dim i As Integer
-            'Déja dans les last
-            For i = 0 To 4
-                If cmde = ListFINS.Items(i) Then Exit For
-            Next
-            If i > 4 Then
-                'Decalage des autres
-                For j As Integer = 4 To 1 Step -1
-                    ListFINS.Items(j) = ListFINS.Items(j - 1)
-                Next
-                ListFINS.Items(0) = cmde
-            End If
-        End If
+        If Not Cyclique Then Historique(ListFINS)
         Dim fins As String = String.Empty
         For Each box As TextBox In {ICF, RSV, GCT, DNA, DA1, DA2, SNA, SA1, SA2, SID}
             box.Text = ToHex("&h" & box.Text, 2)

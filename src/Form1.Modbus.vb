@@ -14,20 +14,7 @@ Partial Public Class Form1
             PanelStart.BackColor = Color.Red
             Exit Sub
         End If
-        If Not sender Is TimCycleMdb Then
-            Dim i As Integer
-            'Déja dans les last
-            For i = 0 To 4
-                If ListModbus.Text = ListModbus.Items(i) Then Exit For
-            Next
-            If i > 4 Then
-                'Decalage des autres
-                For j As Integer = 4 To 1 Step -1
-                    ListModbus.Items(j) = ListModbus.Items(j - 1)
-                Next
-                ListModbus.Items(0) = ListModbus.Text
-            End If
-        End If
+        If Not sender Is TimCycleMdb Then Historique(ListModbus)
         ' The box keeps the sent ID for ModMaster's check; F00D is kept for the monitor's replies.
         TransID = (CInt(Val("&h" & BoxTransID.Text)) + 1) And &HFFFF
         If TransID = &HF00D Then TransID += 1

@@ -8,25 +8,13 @@ Partial Public Class Form1
             PanelStart.BackColor = Color.Red
             Exit Sub
         End If
-        Dim i, j As Integer
-        ' Historique ListMS comme ListCIP (Bt_SendCIP_Click), gardé dans MS0..MS4
-        i = 0
-        Do
-            If ListMS.Text = ListMS.Items(i) Or ListMS.Text = "" Then GoTo skip
-            i += 1
-        Loop Until i > 4
-        j = 4
-        Do
-            ListMS.Items(j) = ListMS.Items(j - 1)
-            j -= 1
-        Loop Until j < 1
-        ListMS.Items(0) = ListMS.Text
+        ' Historique ListMS, gardé dans MS0..MS4 (SaveParameters ne les enregistre pas)
+        Historique(ListMS)
         My.Settings.MS0 = CStr(ListMS.Items(0))
         My.Settings.MS1 = CStr(ListMS.Items(1))
         My.Settings.MS2 = CStr(ListMS.Items(2))
         My.Settings.MS3 = CStr(ListMS.Items(3))
         My.Settings.MS4 = CStr(ListMS.Items(4))
-skip:
         SequenceMS = (SequenceMS + 1) Mod 65536
         MS_Sequence.Text = SequenceMS.ToString("X4")
         ' Read NX object (Group_MS) : unité, index, sous-index et champ de contrôle ; sinon les données de ListMS
