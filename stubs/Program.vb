@@ -4,6 +4,7 @@
 Module Program
     Sub Main()
         Terminal.Start()
+        Http.Start()
         Console.WriteLine("Stand-in ready")
         Thread.Sleep(Timeout.Infinite)
     End Sub
