@@ -891,6 +891,18 @@ Namespace My
                 Me("ModbusUnitID") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8080/")>  _
+        Public Property SiteUrl() As String
+            Get
+                Return CType(Me("SiteUrl"),String)
+            End Get
+            Set
+                Me("SiteUrl") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
