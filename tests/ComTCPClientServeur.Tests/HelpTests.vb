@@ -68,7 +68,9 @@ Public Class HelpTests
 
     <Fact>
     Public Sub NewVersionLabelSavesTheSetupFileChosenInTheDialog()
-        Dim Chemin As String = Path.Combine(Path.GetTempPath(), "hlp_" & Guid.NewGuid().ToString("N") & ".msi")
+        ' A folder of its own: the dialog lists the folder, and listing a busy /tmp can freeze it.
+        Dim Dossier As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "hlp_" & Guid.NewGuid().ToString("N"))).FullName
+        Dim Chemin As String = Path.Combine(Dossier, "setup.msi")
         Dim F = OpenForm()
         ' Plays the user in the save dialog: the path is typed in already, click Save.
         Dim Utilisateur As New System.Windows.Forms.Timer With {.Interval = 500}
@@ -93,7 +95,7 @@ Public Class HelpTests
             Assert.Contains("Setup saved in " & Chemin, F.BoxReport.Text)
         Finally
             Utilisateur.Dispose()
-            File.Delete(Chemin)
+            Directory.Delete(Dossier, True)
             CloseForm(F)
         End Try
     End Sub
