@@ -9,6 +9,7 @@ Module Program
         Modbus.Start()
         NetBios.Start()
         MsgService.Start()
+        Http.Start()
         Console.WriteLine("Stand-in ready")
         Thread.Sleep(Timeout.Infinite)
     End Sub
