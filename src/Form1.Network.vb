@@ -1,7 +1,3 @@
-Imports System.Net
-Imports System.Net.Sockets
-Imports System.Text
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

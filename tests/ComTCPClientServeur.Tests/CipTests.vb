@@ -1,5 +1,3 @@
-Imports System.Text.RegularExpressions
-
 Public Class CipTests
     Private Function OpenCip() As Form1
         Dim F = OpenForm()

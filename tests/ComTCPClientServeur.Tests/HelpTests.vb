@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-
 Public Class HelpTests
     ''' <summary>The stand-in's site (stubs/Http.vb).</summary>
     Shared ReadOnly Site As String = "http://" & StubIP & ":8080/"

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class NetworkTests
     ''' <summary>Texts of the children of a node.</summary>
     Private Shared Function Textes(N As TreeNode) As String()
