@@ -235,7 +235,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ListModbus_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ListModbus.KeyPress
+    Private Sub ListModbus_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ListModbus.KeyPress, ListFINS.KeyPress
 
         Select Case e.KeyChar
             Case "a"c To "f"c
@@ -243,7 +243,7 @@ Partial Public Class Form1
             Case ChrW(Keys.D0) To ChrW(Keys.D9)
             Case ChrW(Keys.A) To ChrW(Keys.F)
             Case ChrW(Keys.Enter)
-                Bt_SendMbus_Click(sender, e)
+                If sender Is ListFINS Then Bt_SendFins_Click(sender, e) Else Bt_SendMbus_Click(sender, e)
                 e.Handled = True
             Case ChrW(Keys.Back)
             Case Else

@@ -145,21 +145,6 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ListFINS_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ListFINS.KeyPress
-        Select Case e.KeyChar
-            Case "a"c To "f"c
-                e.KeyChar = UCase(e.KeyChar)
-            Case ChrW(Keys.D0) To ChrW(Keys.D9)
-            Case ChrW(Keys.A) To ChrW(Keys.F)
-            Case ChrW(Keys.Enter)
-                Bt_SendFins_Click(sender, e)
-                e.Handled = True
-            Case ChrW(Keys.Back)
-            Case Else
-                e.Handled = True
-        End Select
-    End Sub
-
     ''' <summary>Node addresses are typed in hex; Tag and tooltip keep the decimal value.</summary>
     Private Sub DA1_SA1_TextChanged(sender As Object, e As EventArgs) Handles DA1.TextChanged, SA1.TextChanged
         Dim box As TextBox = sender

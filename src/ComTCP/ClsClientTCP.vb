@@ -61,9 +61,7 @@ Public Class ClsClientTCP
             HorlogeC.Enabled = True
             SocketClient.BeginConnect(EpServeur, New AsyncCallback(AddressOf ConnexionCallback), SocketClient)
         Catch ex As Exception
-            Msg = "ERROR: " & ex.Message
-            ExMémoireException = ex
-            IntNuméroEvenement = 10
+            MémoriserErreur(ex)
             HorlogeC.Enabled = True
         End Try
     End Sub
@@ -96,9 +94,7 @@ Public Class ClsClientTCP
                 Msg = "Send failed: not connected"
             End If
         Catch ex As Exception
-            Msg = "ERROR: " & ex.Message
-            ExMémoireException = ex
-            IntNuméroEvenement = 10
+            MémoriserErreur(ex)
         End Try
     End Sub
 
@@ -115,9 +111,7 @@ Public Class ClsClientTCP
                                 New AsyncCallback(AddressOf ReceptionMessageCallback), Client)
         Catch ex As Exception
             If FermetureEnCours Then Exit Sub
-            Msg = "ERROR: " & ex.Message
-            ExMémoireException = ex
-            IntNuméroEvenement = 10
+            MémoriserErreur(ex)
         End Try
     End Sub
 
@@ -144,9 +138,7 @@ Public Class ClsClientTCP
         Catch ex As Exception
             If FermetureEnCours Then Exit Sub
             BolConnected = False
-            Msg = "ERROR: " & ex.Message
-            ExMémoireException = ex
-            IntNuméroEvenement = 10
+            MémoriserErreur(ex)
         End Try
     End Sub
 
@@ -156,10 +148,15 @@ Public Class ClsClientTCP
             Client.EndSend(asyncResult)
         Catch ex As Exception
             If FermetureEnCours Then Exit Sub
-            Msg = "ERROR: " & ex.Message
-            ExMémoireException = ex
-            IntNuméroEvenement = 10
+            MémoriserErreur(ex)
         End Try
+    End Sub
+
+    ''' <summary>Garde l'erreur pour l'horloge, qui lève Erreur sur le thread de l'interface</summary>
+    Private Sub MémoriserErreur(ex As Exception)
+        Msg = "ERROR: " & ex.Message
+        ExMémoireException = ex
+        IntNuméroEvenement = 10
     End Sub
 
     'Delegates
