@@ -41,6 +41,17 @@ Public Module Driver
         Assert.True(WaitFor(Function() F.BtStart.Text = "Stop"), "Start did not connect: " & F.BoxReport.Text)
     End Sub
 
+    ''' <summary>A checked cycle option sends at least 4 times; once unchecked, Envois stops growing.</summary>
+    Public Sub CycleRepeatsThenStops(Cycle As CheckBox, Envois As Func(Of Integer))
+        Cycle.Checked = True
+        Assert.True(WaitFor(Function() Envois() >= 4))
+        Cycle.Checked = False
+        Pump(300)
+        Dim Fin As Integer = Envois()
+        Pump(500)
+        Assert.Equal(Fin, Envois())
+    End Sub
+
     Public Sub CloseForm(F As Form1)
         If F.BtStart.Text = "Stop" Then
             F.BtStart.PerformClick()

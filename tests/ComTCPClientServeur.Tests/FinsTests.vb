@@ -63,14 +63,7 @@ Public Class FinsTests
             Connect(F, 9600)
             F.ListFINS.Text = "0101820001000001"
             F.CycleFINS.Text = "100"
-            F.OptionFINSSendCycle.Checked = True
-            Dim Envois = Function() F.Editeur.Text.Split({"<--: 46494E53"}, StringSplitOptions.None).Length - 1
-            Assert.True(WaitFor(Function() Envois() >= 4), F.Editeur.Text)
-            F.OptionFINSSendCycle.Checked = False
-            Pump(300)
-            Dim Fin As Integer = Envois()
-            Pump(500)
-            Assert.Equal(Fin, Envois())
+            CycleRepeatsThenStops(F.OptionFINSSendCycle, Function() F.Editeur.Text.Split({"<--: 46494E53"}, StringSplitOptions.None).Length - 1)
         Finally
             CloseForm(F)
         End Try

@@ -133,14 +133,7 @@ Public Class ModbusTests
             Connect(F, 502)
             F.ListModbus.Text = "010300010001"
             F.CycleMdb.Text = "100"
-            F.OptionMdbSendCycle.Checked = True
-            Dim Envois = Function() F.Editeur.Text.Split({"<--: "}, StringSplitOptions.None).Length - 1
-            Assert.True(WaitFor(Function() Envois() >= 4), F.Editeur.Text)
-            F.OptionMdbSendCycle.Checked = False
-            Pump(300)
-            Dim Fin As Integer = Envois()
-            Pump(500)
-            Assert.Equal(Fin, Envois())
+            CycleRepeatsThenStops(F.OptionMdbSendCycle, Function() F.Editeur.Text.Split({"<--: "}, StringSplitOptions.None).Length - 1)
         Finally
             CloseForm(F)
         End Try

@@ -68,13 +68,8 @@ Public Class ConnectionTests
         Dim F = OpenForm()
         Try
             SelectTab(F, "Terminal")
-            F.SelectionTCP.Checked = True
-            F.SelectionServer.Checked = True
-            F.BoxRemoteIP.Text = StubIP
-            F.BoxRemotePort.Text = "8000"
             F.BoxLocalPort.Text = "8100"
-            F.BtStart.PerformClick()
-            Assert.True(WaitFor(Function() F.BtStart.Text = "Stop"))
+            Connect(F, 8000, Server:=True)
             Using C As New TcpClient()
                 C.Connect(F.ListInterface.Text, 8100)
                 Assert.True(WaitFor(Function() F.BoxRemotePort.Text = CType(C.Client.LocalEndPoint, IPEndPoint).Port.ToString))

@@ -41,11 +41,8 @@ Public Class TerminalTests
         Dim F = OpenForm()
         Try
             SelectTab(F, "Terminal")
-            F.SelectionTCP.Checked = True
-            F.SelectionServer.Checked = True
             F.BoxLocalPort.Text = "8102"
-            F.BtStart.PerformClick()
-            Assert.True(WaitFor(Function() F.BtStart.Text = "Stop"))
+            Connect(F, 8000, Server:=True)
             F.ListTerm.Text = "OK<CR><LF>"
             F.OptionAutoReply.Checked = True
             Using C As New TcpClient()
