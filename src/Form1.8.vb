@@ -484,7 +484,7 @@ Partial Public Class Form1
     ''''''''''''''''''''''''''''''ICMP ping sur la machine distante "????????????????????????????"''''''''''''''''''''''''
     Private Sub LabPing_Click(sender As Object, e As EventArgs) Handles LabPing.Click
         Dim pingRequest As New Ping ' Create an object that will Send out the Ping.
-        Dim pingOptions As PingOptions = New System.Net.NetworkInformation.PingOptions(3000, True) ' Create options for the ping - Set TTL to 3000
+        Dim pingOptions As PingOptions = New System.Net.NetworkInformation.PingOptions(255, True) ' Create options for the ping - Set TTL to 255
 
         Try
             Dim Data As String = "?????????????????????????????" ' Data To Send.

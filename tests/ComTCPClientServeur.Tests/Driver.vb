@@ -25,6 +25,12 @@ Public Module Driver
         WaitFor(Function() False, Ms)
     End Sub
 
+    ''' <summary>Raises a label's Click as a mouse click on it does (labels have no PerformClick).</summary>
+    Public Sub Clic(C As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, {EventArgs.Empty})
+        Pump(100)
+    End Sub
+
     Public Sub SelectTab(F As Form1, Name As String)
         F.TabC.SelectedTab = F.TabC.TabPages.Cast(Of TabPage).First(Function(p) p.Name = Name)
         Pump(100)

@@ -2,12 +2,6 @@ Public Class HelpTests
     ''' <summary>The stand-in's site (stubs/Http.vb).</summary>
     Shared ReadOnly Site As String = "http://" & StubIP & ":8080/"
 
-    ''' <summary>Raises a label's Click as a mouse click on it does (labels have no PerformClick).</summary>
-    Shared Sub Clic(C As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, {EventArgs.Empty})
-        Pump(100)
-    End Sub
-
     ''' <summary>Puts V as the latest version on the stand-in's site.</summary>
     Shared Sub SiteVersion(V As String)
         Using Web As New WebClient

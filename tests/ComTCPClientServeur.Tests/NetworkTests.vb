@@ -18,8 +18,7 @@ Public Class NetworkTests
 
     ''' <summary>The tree menu's Click, as a click on the menu raises it.</summary>
     Private Shared Sub ClickMenu(F As Form1)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F.CMS, {EventArgs.Empty})
-        Pump(100)
+        Clic(F.CMS)
     End Sub
 
     <Fact>

@@ -91,4 +91,19 @@ Public Class ConnectionTests
             CloseForm(F)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub PingShowsGreenForTheStandInAndRedWhereNothingAnswers()
+        Dim F = OpenForm()
+        Try
+            F.BoxRemoteIP.Text = StubIP
+            Clic(F.LabPing)
+            Assert.Equal(Drawing.Color.GreenYellow, F.LabPing.ForeColor)
+            F.BoxRemoteIP.Text = StubIP.Substring(0, StubIP.LastIndexOf("."c) + 1) & "9"
+            Clic(F.LabPing)
+            Assert.Equal(Drawing.Color.Red, F.LabPing.ForeColor)
+        Finally
+            CloseForm(F)
+        End Try
+    End Sub
 End Class
