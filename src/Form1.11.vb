@@ -369,7 +369,7 @@ sortie:
             Case "05"
                 Editeur.AppendText("[!]: Status: " & Val("&h" & SwapHexBytes(rep.substring(88, 4))).ToString & vbCrLf)
             Case "06"
-                Editeur.AppendText("[!]: Serial Number: " & CStr(Val("&h" & rep.substring(88, 8))) & vbCrLf)
+                Editeur.AppendText("[!]: Serial Number: " & CStr(Val("&h" & SwapHexBytes(rep.substring(88, 8)))) & vbCrLf)
             Case "08"
                 Dim s As String = SwapHexBytes(rep.substring(88, 8))
                 Dim subnet As String = SwapHexBytes(rep.substring(96, 8))

@@ -82,7 +82,7 @@ Partial Public Class Form1
                     cip = svc & CIPPath_Size.Text & "91" & CIPData_Size.Text & TxtToHex(name) & If(name.Length Mod 2 = 1, "00", "")
                     If svc = "4D" Then cip &= Hx(CIPData_Type.Text, 2) & "00"
                     cip &= SwapHexBytes(Hx(CIPQty.Text, 4))
-                    If svc = "4D" Then cip &= Hx(CIPData_Value.Text, (FilterBinary(CIPData_Value.Text).Length + 1) \ 2 * 2)
+                    If svc = "4D" Then cip &= Hx(CIPData_Value.Text, ((FilterBinary(CIPData_Value.Text).Length + 1) \ 2) * 2)
                 End If
                 EIPItem2L.Text = (cip.Length \ 2).ToString("X4")
                 Dim n As Integer = Val("&h" & Hx(EIPItem1L.Text, 4))
@@ -162,7 +162,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub EIPItem1Data_Leave(sender As Object, e As EventArgs) Handles EIPItem1Data.Leave
-        EIPItem1Data.Text = Hx(EIPItem1Data.Text, (FilterBinary(EIPItem1Data.Text).Length + 1) \ 2 * 2)
+        EIPItem1Data.Text = Hx(EIPItem1Data.Text, ((FilterBinary(EIPItem1Data.Text).Length + 1) \ 2) * 2)
     End Sub
 
     Private Sub ListCIP_Leave(sender As Object, e As EventArgs) Handles ListCIP.Leave
@@ -210,8 +210,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub LabFlecheCmd_Click(sender As Object, e As EventArgs) Handles LabFlecheCmd.Click
-        AideCodes(EIPCommand, {"0004 List Services", "0063 List Identity", "0064 List Interfaces", "0065 Register Session",
-                               "0066 UnRegister Session", "006F Send RR Data", "0070 Send Unit Data"})
+        AideCodes(EIPCommand, {"0004 List Services", "0065 Register Session", "0066 UnRegister Session", "006F Send RR Data"})
     End Sub
 
     Private Sub LabFlecheService_Click(sender As Object, e As EventArgs) Handles LabFlecheService.Click

@@ -7,12 +7,16 @@ Public Class CipTests
     End Function
 
     <Fact>
-    Public Sub SendShowsTheProductName()
+    Public Sub SendShowsTheProductNameAndSerialNumber()
         Dim F = OpenCip()
         Try
             F.CIPAttribut.Text = "07"
             F.Bt_SendCIP.PerformClick()
             Assert.True(WaitFor(Function() F.Editeur.Text.Contains("[!]: Product Name: NJ501-1500")), F.Editeur.Text)
+            ' UDINT 1A2B3C4D, sent little-endian
+            F.CIPAttribut.Text = "06"
+            F.Bt_SendCIP.PerformClick()
+            Assert.True(WaitFor(Function() F.Editeur.Text.Contains("[!]: Serial Number: 439041101")), F.Editeur.Text)
         Finally
             CloseForm(F)
         End Try
@@ -35,6 +39,30 @@ Public Class CipTests
                            "4C0591074" & "36F756E74657200" & "0100\r?\n", F.Editeur.Text)
             ' Counter = 1234 (INT C3): reply service CC, status 0, type C3 00, value D204
             Assert.Matches("-->: 6F00[0-9A-F]{76}CC000000C300D204\r?\n", F.Editeur.Text)
+        Finally
+            CloseForm(F)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WrittenTagIsReadBack()
+        Dim F = OpenCip()
+        Try
+            F.CIPService.Text = "4D"
+            F.ListTagName.Text = "Counter"
+            F.CIPData_Type.Text = "C3"
+            F.CIPData_Value.Text = "2909"
+            F.Bt_SendCIP.PerformClick()
+            ' Write Tag reply: service CD, status 0
+            Assert.True(WaitFor(Function() Regex.IsMatch(F.Editeur.Text, "-->: 6F00[0-9A-F]{76}CD000000\r?\n")), F.Editeur.Text)
+            F.CIPService.Text = "4C"
+            F.Bt_SendCIP.PerformClick()
+            Assert.True(WaitFor(Function() Regex.IsMatch(F.Editeur.Text, "-->: 6F00[0-9A-F]{76}CC000000C3002909\r?\n")), F.Editeur.Text)
+            ' Counter back to 1234 for the other tests
+            F.CIPService.Text = "4D"
+            F.CIPData_Value.Text = "D204"
+            F.Bt_SendCIP.PerformClick()
+            Assert.True(WaitFor(Function() Regex.Matches(F.Editeur.Text, "CD000000\r?\n").Count = 2), F.Editeur.Text)
         Finally
             CloseForm(F)
         End Try
