@@ -298,9 +298,9 @@ Partial Public Class Form1
             'Décode le Fn Code dans la trame
             Fn = Mid(Temp, 3, 2)
             'Décode le Start Address dans la trame
-            RequestStartAddr = Val("&h" & Mid$(Temp, 5, 4))
+            RequestStartAddr = Val("&h" & Mid$(Temp, 5, 4) & "&")
             'Décode le Qty de la trame
-            RequestFrameQty = Val("&h" & Mid$(Temp, 9, 4))
+            RequestFrameQty = Val("&h" & Mid$(Temp, 9, 4) & "&")
 
             Reply = Strings.Left(Temp, 2) & Fn
 
@@ -544,8 +544,8 @@ Partial Public Class Form1
                     Next
 
                     'Output registers
-                    RequestStartAddr = Val("&h" & Mid(Temp, 13, 4))
-                    RequestFrameQty = Val("&h" & Mid(Temp, 17, 4))
+                    RequestStartAddr = Val("&h" & Mid(Temp, 13, 4) & "&")
+                    RequestFrameQty = Val("&h" & Mid(Temp, 17, 4) & "&")
 
                     If RequestFrameQty > 121 Then
                         ErrMsg = "Quantity > 79"

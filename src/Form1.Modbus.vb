@@ -33,8 +33,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TimCycleMdb_Tick(sender As Object, e As EventArgs) Handles TimCycleMdb.Tick
-        ' A cycle left checked sends only from its own tab, as a client.
-        If TabC.SelectedTab.Name = "Modbus" And Connected And SelectionClient.Checked Then Bt_SendMbus_Click(TimCycleMdb, e)
+        ' A cycle left checked sends only from its own tab, as a client, and skips while a reply is received.
+        If TabC.SelectedTab.Name = "Modbus" And Connected And SelectionClient.Checked And Not Receiving Then Bt_SendMbus_Click(TimCycleMdb, e)
     End Sub
 
     Private Sub CheckBoxMonitor_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxMonitor.CheckedChanged
@@ -50,7 +50,7 @@ Partial Public Class Form1
     ''' puts the reply in Reg/Coil and the grid. LabMonitor stays Gold until a good reply comes.
     ''' </summary>
     Private Sub TimMonitorMdb_Tick(sender As Object, e As EventArgs) Handles TimMonitorMdb.Tick
-        If TabC.SelectedTab.Name <> "Modbus" Or Not SelectionClient.Checked Or Not OptionModbus.Checked Or Not Connected Then Exit Sub
+        If TabC.SelectedTab.Name <> "Modbus" Or Not SelectionClient.Checked Or Not OptionModbus.Checked Or Not Connected Or Receiving Then Exit Sub
         Dim Debut, Qte As Integer
         Dim Fn As String
         If DgReg.Visible Then

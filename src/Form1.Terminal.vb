@@ -134,7 +134,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TimCycleTerm_Tick(sender As Object, e As EventArgs) Handles TimCycleTerm.Tick
-        If TabC.SelectedTab.Name = "Terminal" And Connected Then TermSend()
+        ' Skips while a reply is received: TermSend clears Recv before TimRcv analyses it.
+        If TabC.SelectedTab.Name = "Terminal" And Connected And Not Receiving Then TermSend()
     End Sub
 
     Private Sub AnalyseTerminalrep()

@@ -60,6 +60,9 @@ Public Class ModbusTests
                 Assert.Equal("000100000006010600050123", Echanger(S, "000100000006010600050123"))
                 Assert.Equal("0123", F.DgReg(5, 0).Value)
                 Assert.Equal("000200000007010304012300" & "06", Echanger(S, "000200000006010300050002"))
+                ' 16-bit addresses from 8000 up: read as 32768.., over FFFF refused with exception 02
+                Assert.Equal("0003000000050103028000", Echanger(S, "000300000006010380000001"))
+                Assert.Equal("000400000003018302", Echanger(S, "0004000000060103FFF00020"))
             End Using
         Finally
             CloseForm(F)
@@ -127,13 +130,17 @@ Public Class ModbusTests
     End Sub
 
     <Fact>
-    Public Sub CyclicSendStopsWhenUnchecked()
+    Public Sub CyclicSendAtTwentyMsKeepsRunningThenStops()
         Dim F = OuvrirModbus()
         Try
             Connect(F, 502)
             F.ListModbus.Text = "010300010001"
-            F.CycleMdb.Text = "100"
-            CycleRepeatsThenStops(F.OptionMdbSendCycle, Function() F.Editeur.Text.Split({"<--: "}, StringSplitOptions.None).Length - 1)
+            F.CycleMdb.Text = "20"
+            Dim Depart As Integer = CInt("&h" & F.BoxTransID.Text)
+            F.OptionMdbSendCycle.Checked = True
+            Pump(5000)
+            Assert.True(CInt("&h" & F.BoxTransID.Text) - Depart > 20, F.BoxTransID.Text)
+            CycleRepeatsThenStops(F.OptionMdbSendCycle, Function() CInt("&h" & F.BoxTransID.Text))
         Finally
             CloseForm(F)
         End Try
