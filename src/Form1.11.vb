@@ -33,7 +33,7 @@ Partial Public Class Form1
         End If
 
         ' Options field is bytes 20–23 and must be zero.
-        If Val(Reply.Substring(40, 8)) Then
+        If Val("&h" & Reply.Substring(40, 8)) Then
             Editeur.AppendText("[!]: OPTION should be 00000000" & vbCrLf)
             Return False
         End If
@@ -143,9 +143,6 @@ Partial Public Class Form1
 
     End Function
     Private Sub CloseEipSession()
-        SessionID = ""
-        Vsid = 0
-        EIPSession.Text = "00000000"
         If clientTCP.Connected = True Then
             Dim msg As String
             SenderID += 0
@@ -160,6 +157,9 @@ Partial Public Class Form1
             clientTCP.SendBin(TxtToarByte(msg))
             clientTCP.SubDeconnexionDuServeur()
         End If
+        SessionID = ""
+        Vsid = 0
+        EIPSession.Text = "00000000"
     End Sub
 
     Private Sub CloseCIP()

@@ -60,14 +60,14 @@ Partial Public Class Form1
 
             Case "Fill Coils"
 
-                Dim LineQty As Integer = Math.Ceiling(CoilLastAddress / 16)
+                Dim LineQty As Integer = Math.Ceiling((CoilLastAddress - CInt(StartAddress.Text)) / 16)
 
                 'Remplissage des cellules
                 For i = 0 To 99
                     CoilAddress = CInt(StartAddress.Text) + i * 16
 
                     Dim LastCoil As Long = CoilAddress + 15
-                    If LastCoil > CoilLastAddress Then
+                    If LastCoil >= CoilLastAddress Then
                         LastCoil = CoilLastAddress - 1
                     End If
 
@@ -144,7 +144,7 @@ Partial Public Class Form1
     Private Sub UnitID_Leave(sender As Object, e As EventArgs) Handles UnitID.Leave
 
         If UnitID.Text.Length = 1 Then UnitID.Text = "0" & UnitID.Text
-        If Val("&h" & UnitID.Text) < 1 Or Val("&h" & UnitID.Text) > 256 Then UnitID.Text = "FF"
+        If Val("&h" & UnitID.Text) < 1 Or Val("&h" & UnitID.Text) > 255 Then UnitID.Text = "FF"
     End Sub
 
     Private Sub StartAddressQty_Leave(sender As Object, e As EventArgs) Handles StartAddress.Leave, Quantity.Leave
@@ -157,7 +157,7 @@ Partial Public Class Form1
         If CInt(Quantity.Text) < 1 Then Quantity.Text = "1"
         If CInt(Quantity.Text) > 125 Then Quantity.Text = "125"
 
-        If CInt(StartAddress.Text) > UShort.MaxValue - 125 Then Quantity.Text = Str(UShort.MaxValue - CInt(StartAddress.Text))
+        If CInt(StartAddress.Text) + CInt(Quantity.Text) > UShort.MaxValue + 1 Then Quantity.Text = Str(UShort.MaxValue + 1 - CInt(StartAddress.Text))
         RefreshGrid()
     End Sub
     Private Sub StartAddress_KeyPress(sender As Object, e As KeyPressEventArgs) Handles StartAddress.KeyPress
@@ -281,8 +281,8 @@ Partial Public Class Form1
         'Récupère le Transaction ID
         TransID = Strings.Left(Temp, 8)
 
-        'Contrôle si la trame de requête est d'une longueur inférieure de 9 caractere. Si oui, rejet de la trame
-        If Temp.Length < 9 Then
+        'Contrôle si la trame de requête est d'une longueur inférieure à 6 octets (12 caractères). Si oui, rejet de la trame
+        If Temp.Length < 12 Then
             ErrMsg = "Modbus Request format error"
         Else
             long_donnees = Binrequest(4) * 256 + Binrequest(5)
@@ -318,13 +318,13 @@ Partial Public Class Form1
 
                     If RequestFrameQty > 2000 Then
                         ErrMsg = "Quantity > 7D0"
-                        ErrCode = "02"
+                        ErrCode = "03"
                         GoTo Fin
                     End If
 
                     If RequestStartAddr + RequestFrameQty > 65536 Then
                         ErrMsg = "Address over (> FFFF)"
-                        ErrCode = "03"
+                        ErrCode = "02"
                         GoTo Fin
                     End If
 
@@ -367,7 +367,7 @@ Partial Public Class Form1
 
                     If RequestFrameQty > 125 Then
                         ErrMsg = "Quantity > 125"
-                        ErrCode = "02"
+                        ErrCode = "03"
                         GoTo Fin
                     End If
 
@@ -430,15 +430,15 @@ Partial Public Class Form1
 
                     If RequestFrameQty > 120 Then
                         ErrMsg = " Quantity > 120 (max allowed)"
-                        ErrCode = "02"
+                        ErrCode = "03"
                         GoTo Fin
 
                     ElseIf RequestFrameQty < 1 Then
                         ErrMsg = " Quantity = 0"
-                        ErrCode = "02"
+                        ErrCode = "03"
                         GoTo Fin
 
-                    ElseIf RequestStartAddr + RequestFrameQty > 65535 Then
+                    ElseIf RequestStartAddr + RequestFrameQty > 65536 Then
                         ErrMsg = " Address over (> FFF)"
                         ErrCode = "02"
                         GoTo Fin
@@ -478,12 +478,12 @@ Partial Public Class Form1
 
                     If RequestFrameQty > 1968 Then                                  'Etendu de 125 à 1968 pour essai
                         ErrMsg = "Quantity > 7B0"
-                        ErrCode = "02"
+                        ErrCode = "03"
                         GoTo Fin
 
                     ElseIf RequestFrameQty < 1 Then
                         ErrMsg = "Quantity = 0"
-                        ErrCode = "02"
+                        ErrCode = "03"
                         GoTo Fin
 
                     ElseIf RequestStartAddr + RequestFrameQty > 65536 Then
@@ -521,12 +521,12 @@ Partial Public Class Form1
 
                     If RequestFrameQty > 125 Then
                         ErrMsg = "Quantity > 7D"
-                        ErrCode = "02"
+                        ErrCode = "03"
                         GoTo Fin
 
                     ElseIf RequestFrameQty < 1 Then
                         ErrMsg = "Quantity = 0"
-                        ErrCode = "02"
+                        ErrCode = "03"
                         GoTo Fin
 
                     ElseIf RequestStartAddr + RequestFrameQty > 65536 Then
@@ -536,12 +536,7 @@ Partial Public Class Form1
                     End If
 
                     'Reply: 17 02 0 FE Read 1 data
-
-                    Reply = Reply & (RequestFrameQty * 2).ToString("X2")
-
-                    For ModbusFrameAddr = RequestStartAddr To RequestStartAddr + RequestFrameQty - 1
-                        Reply = Reply & Reg(ModbusFrameAddr).ToString("X4")
-                    Next
+                    Dim ReadStartAddr As Long = RequestStartAddr, ReadFrameQty As Integer = RequestFrameQty
 
                     'Output registers
                     RequestStartAddr = Val("&h" & Mid(Temp, 13, 4) & "&")
@@ -549,7 +544,7 @@ Partial Public Class Form1
 
                     If RequestFrameQty > 121 Then
                         ErrMsg = "Quantity > 79"
-                        ErrCode = "02"
+                        ErrCode = "03"
                         GoTo Fin
                     End If
 
@@ -580,6 +575,13 @@ Partial Public Class Form1
                     For j = 1 To Len(DataCoil) Step 4
                         Reg(RequestStartAddr) = CInt("&h" & Mid(DataCoil, j, 4))
                         RequestStartAddr += 1
+                    Next
+
+                    'The write is performed before the read
+                    Reply = Reply & (ReadFrameQty * 2).ToString("X2")
+
+                    For ModbusFrameAddr = ReadStartAddr To ReadStartAddr + ReadFrameQty - 1
+                        Reply = Reply & Reg(ModbusFrameAddr).ToString("X4")
                     Next
 
                     RefreshGrid()
@@ -625,8 +627,8 @@ Fin:
         Dim UID As Integer
 
         Buf = arByteToHex(Binrep)
-        TransID = Buf.Substring(0, 4)
-        UID = Binrep(4) * 255 + Binrep(5)
+        TransID = Strings.Left(Buf, 4)
+        If Binrep.Length > 5 Then UID = Binrep(4) * 255 + Binrep(5)
 
         If TransID = "F00D" Then
 
