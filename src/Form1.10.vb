@@ -116,6 +116,7 @@ Partial Public Class Form1
                         NodeTree.Nodes(MyNode).Name = NewIP
                         NodeTree.Nodes(MyNode).Text = NewIP & ": " & GetDevice.ProductName
                     ElseIf NodeTree.Nodes(MyNode).Tag = "" Or NodeTree.Nodes(MyNode).Tag = "Unknown" Then
+                        Device(i).Model = GetDevice.ProductName
                         NodeTree.Nodes(MyNode).Tag = Device(i).Model
                         NodeTree.Nodes(MyNode).Text = NewIP & ": " & GetDevice.ProductName
                     End If
@@ -157,7 +158,7 @@ Partial Public Class Form1
                             ' Vendor ID is little-endian in bytes 48-49. For example, 2F 00 gives
                             ' 47.
                             EipReply.VendorID = Recv(48) + Recv(49) * 256
-                            EipReply.Status = Hex(Recv(57)) & Hex(Recv(56))
+                            EipReply.Status = Recv(57).ToString("X2") & Recv(56).ToString("X2")
 
                             Dim EIPname(lenStr) As Byte
                             Array.Copy(Recv, 63, EIPname, 0, EIPname.Count)
@@ -181,10 +182,10 @@ Partial Public Class Form1
                             ' And binds tighter than Or, so each test is (Status And bit) Or
                             ' (Status And bit). The second test runs later and overrides the
                             ' first, so 512 always ends at index 3.
-                            If CLng(EipReply.Status) And 256 Or CLng(EipReply.Status) And 512 Then
+                            If CLng("&H" & EipReply.Status) And 256 Or CLng("&H" & EipReply.Status) And 512 Then
                                 NodeTree.Nodes(MyNode).ImageIndex = 2
                             End If
-                            If CLng(EipReply.Status) And 512 Or CLng(EipReply.Status) And 1024 Then
+                            If CLng("&H" & EipReply.Status) And 512 Or CLng("&H" & EipReply.Status) And 1024 Then
                                 NodeTree.Nodes(MyNode).ImageIndex = 3
                             End If
 
@@ -284,10 +285,10 @@ Partial Public Class Form1
                                         End If
                                     Else
                                         NodeTree.Nodes(MyNode).ImageIndex = 6
-                                        If CLng(GetDevice.Status) And 256 Or CLng(GetDevice.Status) And 512 Then
+                                        If CLng("&H" & GetDevice.Status) And 256 Or CLng("&H" & GetDevice.Status) And 512 Then
                                             NodeTree.Nodes(MyNode).ImageIndex = 2
                                         End If
-                                        If CLng(GetDevice.Status) And 512 Or CLng(GetDevice.Status) And 1024 Then
+                                        If CLng("&H" & GetDevice.Status) And 512 Or CLng("&H" & GetDevice.Status) And 1024 Then
                                             NodeTree.Nodes(MyNode).ImageIndex = 3
                                         End If
                                     End If
@@ -383,7 +384,7 @@ SortieScan:
                 cmd = "4C059107" & TxtToHex("_ErrSta") & "000100"
                 If Not SendEIP(ipAddr, cmd, False) Then Return 0
                 ' Reads the reply from the shared Recv field that SendEIP fills.
-                If Recv.Count > 44 Then
+                If Recv.Count > 46 Then
                     If Recv(46) And &H20 Or Recv(46) And &H40 Then Status = 2
                     ' Bit 0x80 is tested last, so it wins over the 0x20/0x40 result.
                     If Recv(46) And &H80 Then Status = 3
@@ -393,7 +394,7 @@ SortieScan:
                 Status = 1
                 cmd = "4D0321000504240100000000008000000100800007000000000000FF0601"
                 If Not SendEIP(ipAddr, cmd, False) Then Return 0
-                If Reply.Length > 128 Then
+                If Reply.Length > 135 Then
                     ' The FINS part of the hex reply starts at character 128. Characters 4-7 form
                     ' a 16-bit word, e.g. "0040" gives 64, which sets status 2.
                     ReponseFINS = Reply.Substring(128)

@@ -92,7 +92,7 @@ Partial Public Class Form1
                 Me.NodeTree.Nodes(Ipaddr).Nodes("EIP").Nodes("TagNameServer").Tag = Str(i)
             Case "CJ"
                 trame = "520220062401069C06000102206A240001000100"
-                If SendEIP(Ipaddr, trame, True) = False Or (Recv.Count < 48) Then
+                If SendEIP(Ipaddr, trame, True) = False Or (Recv.Count < 49) Then
                     probleme = True
                     Exit Select
                 End If
@@ -599,8 +599,8 @@ Partial Public Class Form1
                         EipAttribut.ProductCode = Recv(48) + Recv(49) * 256
                         ' Str adds a leading space to each part, so 3 and 2 give " 3. 2".
                         EipAttribut.Revision = Str(Recv(50)) + "." + Str(Recv(51))
-                        ' Hex does not pad: byte 52 = &H30 and byte 53 = &H01 give "130".
-                        EipAttribut.Status = Hex(Recv(53)) + Hex(Recv(52))
+                        ' Four hex digits: byte 52 = &H30 and byte 53 = &H01 give "0130".
+                        EipAttribut.Status = Recv(53).ToString("X2") + Recv(52).ToString("X2")
                         EipAttribut.SerialNumber = " " + ToHex(Recv(57), 2) + ToHex(Recv(56), 2) + ToHex(Recv(55), 2) + ToHex(Recv(54), 2)
 
                         ReDim toConvBuffVendor(DevDescLen)

@@ -146,7 +146,7 @@ Partial Public Class Form1
         M(107).Code = "806C" : M(107).msg = "NSJ5-SQ00-M3D"
         M(108).Code = "806D" : M(108).msg = "NSJ5-SQ01-M3D"
         M(109).Code = "806E" : M(109).msg = "NSJ8-TV00-M3D"
-        M(110).Code = "806F" : M(110).msg = "NSJ5-TV01-M3D"
+        M(110).Code = "806F" : M(110).msg = "NSJ8-TV01-M3D"
 
         ' 80B0 to 80B4 name the -EIP variants, and 80C9 to 80CD below name the same CPU numbers
         ' without the suffix. These are distinct codes and need separate entries.

@@ -29,6 +29,7 @@ Partial Public Class Form1
         FinsErr.StatusMessage = ""
         FinsErr.NonFatal = False
         FinsErr.Fatal = False
+        FinsErr.Network = False
 
         ' Bit 15 and bits 7 and 6 are status flags, not part of the error code. Each one that is
         ' set adds its own phrase to StatusMessage, so several phrases can appear together.
@@ -303,7 +304,7 @@ Partial Public Class Form1
         ' the next four are the non-fatal word.
         Dim ErrCount As Integer
 
-        ErrCount = Val("&h" + DoubleError.Substring(0, 4))
+        ErrCount = Val("&h" + DoubleError.Substring(0, 4) + "&")
         ' One line is written for each set bit, so a single reply can add several lines. In the
         ' fatal word, bits 1 to 5 are not checked and never produce a line.
         If ErrCount > 0 Then
@@ -325,7 +326,7 @@ Partial Public Class Form1
         End If
         ' The non-fatal word is decoded the same way. Only bits 2 to 7, 9 and 11 to 14 are
         ' checked, and any other set bit writes nothing.
-        ErrCount = Val("&h" + DoubleError.Substring(4, 4))
+        ErrCount = Val("&h" + DoubleError.Substring(4, 4) + "&")
         If ErrCount > 0 Then
             ' These masks are written in decimal. For example, 4 is &H4 and 512 is &H200, which is
             ' bit 9.

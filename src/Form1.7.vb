@@ -75,14 +75,17 @@ Partial Public Class Form1
 
             NodeTree.Nodes.Add(ListInterface.Text & ": " & Dns.GetHostName)
             NodeTree.Nodes(0).Tag = ListInterface.Text
-            ' ListInterface.Text must parse as an IP address. If it does not, the outer Catch
-            ' shows the error and none of the saved requests or Modbus settings below are loaded.
-            Dim IpLoc As IPAddress = IPAddress.Parse(ListInterface.Text)
-            ' Only the first three octets of the local address are copied. The fourth box is left
-            ' as it is.
-            BoxIP0.Text = IpLoc.GetAddressBytes()(0)
-            BoxIP1.Text = IpLoc.GetAddressBytes()(1)
-            BoxIP2.Text = IpLoc.GetAddressBytes()(2)
+            ' ListInterface.Text is empty when the computer has no IPv4 address. Otherwise it must
+            ' parse as an IP address, or the outer Catch shows the error and none of the saved
+            ' requests or Modbus settings below are loaded.
+            If ListInterface.Text <> "" Then
+                Dim IpLoc As IPAddress = IPAddress.Parse(ListInterface.Text)
+                ' Only the first three octets of the local address are copied. The fourth box is
+                ' left as it is.
+                BoxIP0.Text = IpLoc.GetAddressBytes()(0)
+                BoxIP1.Text = IpLoc.GetAddressBytes()(1)
+                BoxIP2.Text = IpLoc.GetAddressBytes()(2)
+            End If
 
             ListCIP.Items(0) = My.Settings.CIP0
             ListCIP.Items(1) = My.Settings.CIP1

@@ -223,7 +223,7 @@ Partial Public Class Form1
         Next
 
         'affecte à ListInterface le 1er élément de la liste
-        ListInterface.Text = CStr(ListInterface.Items(0))
+        If ListInterface.Items.Count > 0 Then ListInterface.Text = CStr(ListInterface.Items(0))
 
     End Sub
     Private Sub LabRefresh_Click(sender As Object, e As EventArgs) Handles LabRefresh.Click
@@ -389,23 +389,22 @@ Partial Public Class Form1
         While i < 8
             ' The eight bytes are read from B(7) down to B(0), so B(0) is the least significant
             ' byte of a 64-bit nanosecond count, and B needs at least eight entries. Each unit is
-            ' taken with Math.Round, so a fraction of one half or more rounds up and leaves a
-            ' negative remainder for the next unit. For example, 90061001000000 ns gives
-            ' "1d1h1m1s1.000".
+            ' the whole count of what remains, and the last three digits are the microseconds.
+            ' For example, 90061001000000 ns gives "1d1h1m1s1.000".
             sB = sB + B(7 - i).ToString("X2")
             i += 1
         End While
         Nsec = Val("&h" + sB)
-        j = Math.Round(Nsec / sec_j)
-        Nsec = (((Nsec / sec_j) - j) * sec_j)
-        h = Math.Round(Nsec / sec_h)
-        Nsec = (((Nsec / sec_h) - h) * sec_h)
-        m = Math.Round(Nsec / sec_m)
-        Nsec = (((Nsec / sec_m) - m) * sec_m)
-        s = Math.Round(Nsec / sec_s)
-        Nsec = (((Nsec / sec_s) - s) * sec_s)
-        ms = Math.Round(Nsec / sec_ms)
-        Nsec = Math.Round(((Nsec / sec_ms) - ms) * sec_ms)
+        j = Math.Floor(Nsec / sec_j)
+        Nsec = Nsec - j * sec_j
+        h = Math.Floor(Nsec / sec_h)
+        Nsec = Nsec - h * sec_h
+        m = Math.Floor(Nsec / sec_m)
+        Nsec = Nsec - m * sec_m
+        s = Math.Floor(Nsec / sec_s)
+        Nsec = Nsec - s * sec_s
+        ms = Math.Floor(Nsec / sec_ms)
+        Nsec = Math.Floor((Nsec - ms * sec_ms) / 1000)
         Return j.ToString & "d" & h.ToString & "h" & m.ToString & "m" & s.ToString & "s" & ms.ToString & "." & Strings.Right("000" & Nsec.ToString, 3)
     End Function
 
@@ -506,6 +505,8 @@ Partial Public Class Form1
         Catch ex As Exception
             LabPing.ForeColor = Color.Red
             Me.Cursor = Cursors.Default
+        Finally
+            pingRequest.Dispose()
         End Try
     End Sub
 

@@ -141,7 +141,7 @@ Partial Public Class Form1
     Private Sub BoxRemoteIP_Leave(sender As Object, e As EventArgs) Handles BoxRemoteIP.Leave
         Try
             Dim ip As IPAddress = IPAddress.Parse(BoxRemoteIP.Text)
-            BoxRemoteIP.Text = ip.GetAddressBytes()(0) & "." & ip.GetAddressBytes()(1) & "." & ip.GetAddressBytes()(2) & "." & ip.GetAddressBytes()(3)
+            BoxRemoteIP.Text = ip.ToString
             LabPing.ForeColor = Color.Silver
         Catch ex As Exception
 
@@ -153,16 +153,20 @@ Partial Public Class Form1
     Private Sub OnUDPreceive(ByVal asr As IAsyncResult)
         If Not IsNothing(ClientUDP) Then
             Try
-                Recv = Nothing
                 ' EndReceive also fills RemoteEP with the sender of the datagram.
-                Recv = ClientUDP.EndReceive(asr, RemoteEP) ' Récupération des données
+                Dim Datagramme() As Byte = ClientUDP.EndReceive(asr, RemoteEP) ' Récupération des données
                 BeginInvoke(New MethodInvoker(Sub() TimeOut.Enabled = False)) ' timers belong to the UI thread
                 ReplyOk = True
                 Receiving = False
-                ' The analysis is posted to the UI thread and reads the Recv field there.
-                BeginInvoke(New delegueAnalyse(AddressOf Analyse_reception), Recv) ' appel de l'analyse de la reception
-                ' The receive is re-armed only after the datagram has been taken. If EndReceive
-                ' throws, the catch skips this line and no further datagram is awaited.
+                ' The analysis is posted to the UI thread, which puts this datagram in Recv there.
+                BeginInvoke(New delegueAnalyse(Sub(d)
+                                                   Recv = d
+                                                   Analyse_reception()
+                                               End Sub), Datagramme) ' appel de l'analyse de la reception
+                ' The receive is re-armed only after the datagram has been taken.
+                ClientUDP.BeginReceive(AddressOf OnUDPreceive, Nothing)
+            Catch ex As SocketException When ex.SocketErrorCode = SocketError.ConnectionRefused Or ex.SocketErrorCode = SocketError.ConnectionReset
+                ' An unreachable port reported for an earlier datagram: wait for the next one.
                 ClientUDP.BeginReceive(AddressOf OnUDPreceive, Nothing)
             Catch ex As Exception
             End Try
@@ -248,6 +252,7 @@ Partial Public Class Form1
             Exit Sub
         Else
             TimeOut.Enabled = False
+            TimRcv.Enabled = False
             probleme = False
             If Not Receiving Then
                 Receiving = True
@@ -261,6 +266,7 @@ Partial Public Class Form1
                 Dim L As Integer = Recv.Length
                 ReDim Preserve Recv(Recv.Length + Rcv.Length - 1)
                 Array.Copy(Rcv, 0, Recv, L, Rcv.Length)
+                TimRcv.Enabled = True 'décobtement pour attendre la fin de la réception
             End If
         End If
     End Sub
@@ -318,13 +324,13 @@ Partial Public Class Form1
     ''' <summary>Timeout paramétrable</summary>
     Private Sub BoxTimeout_TextChanged(sender As Object, e As EventArgs) Handles BoxTimeout.TextChanged
         Dim time As Integer = Val(BoxTimeout.Text)
-        ' Val gives 0 for empty or non-numeric text, so both that and values above 9999 fall back
-        ' to 500 ms. Writing "500" re-enters this handler once with a valid value.
-        If time = 0 Or time > 9999 Then
+        ' Val gives 0 for empty or non-numeric text, so both that, negative values and values above
+        ' 9999 fall back to 500 ms. Writing "500" re-enters this handler once with a valid value.
+        If time <= 0 Or time > 9999 Then
             BoxTimeout.Text = 500
         End If
-        ' The interval is in milliseconds and comes from the corrected text.
-        TimeOut.Interval = BoxTimeout.Text
+        ' The interval is in milliseconds and comes from Val of the corrected text.
+        TimeOut.Interval = Val(BoxTimeout.Text)
     End Sub
     ''' <summary>Choix de l'adresse sur le sous-réseau de l'ordinateur</summary>
     Private Sub OptionRemote_CheckedChanged(sender As Object, e As EventArgs) Handles OptionRemote.CheckedChanged, OptionLocal.CheckedChanged

@@ -105,8 +105,9 @@ Public Class ClsServeurTCP
                 ' Errors from public methods are raised at once on the caller's thread, not
                 ' through the timer.
                 RaiseEvent Erreur(ex, ex.TargetSite.ToString)
-                ExMémoireException = Nothing
+                If IntNuméroEvenement <> EnumEvenement.Erreur Then ExMémoireException = Nothing
                 BolServeurEnRoute = False
+                If SocketServeur IsNot Nothing Then SocketServeur.Close()
             End Try
             Return BolServeurEnRoute
         Else
@@ -133,7 +134,7 @@ Public Class ClsServeurTCP
         Catch ex As Exception
             Msg = "ERROR: " & ex.Message
             RaiseEvent Erreur(ex, ex.TargetSite.ToString)
-            ExMémoireException = Nothing
+            If IntNuméroEvenement <> EnumEvenement.Erreur Then ExMémoireException = Nothing
         End Try
     End Sub
     ''' <summary>
@@ -154,7 +155,7 @@ Public Class ClsServeurTCP
         Catch ex As Exception
             Msg = "ERROR: " & ex.Message
             RaiseEvent Erreur(ex, ex.TargetSite.ToString)
-            ExMémoireException = Nothing
+            If IntNuméroEvenement <> EnumEvenement.Erreur Then ExMémoireException = Nothing
         End Try
     End Sub
 
@@ -175,7 +176,7 @@ Public Class ClsServeurTCP
         Catch ex As Exception
             Msg = "ERROR: " & ex.Message
             RaiseEvent Erreur(ex, ex.TargetSite.ToString)
-            ExMémoireException = Nothing
+            If IntNuméroEvenement <> EnumEvenement.Erreur Then ExMémoireException = Nothing
         End Try
     End Sub
     Public Sub SubArreterServeur()
@@ -196,7 +197,7 @@ Public Class ClsServeurTCP
         Catch ex As Exception
             Msg = "ERROR: " & ex.Message
             RaiseEvent Erreur(ex, ex.TargetSite.ToString)
-            ExMémoireException = Nothing
+            If IntNuméroEvenement <> EnumEvenement.Erreur Then ExMémoireException = Nothing
         End Try
     End Sub
 
@@ -211,11 +212,11 @@ Public Class ClsServeurTCP
                 SocketClient = Socket.EndAccept(asyncResult)
                 'Dimensionne le byte buffer.
                 ReDim TabBytBufferReception(1024)
+                FermetureSocketClientEnCours = False
                 'Debut des réceptions.
                 SocketClient.BeginReceive(TabBytBufferReception, 0, 1024, SocketFlags.None, _
                                             New AsyncCallback(AddressOf ReceptionMessageCallback), SocketClient)
 
-                FermetureSocketClientEnCours = False
                 'réccupération des infos du client.
                 EpClient = CType(SocketClient.RemoteEndPoint, IPEndPoint)
                 BolClientConnected = True
@@ -274,6 +275,12 @@ Public Class ClsServeurTCP
             ' The exception is kept for the timer, which raises Erreur with it and then clears it.
             ExMémoireException = ex
             IntNuméroEvenement = 10
+            ' Connection reset by the client: close it and wait for a new client.
+            If BolServeurEnRoute AndAlso Not FermetureSocketClientEnCours Then
+                CType(asyncResult.AsyncState, Socket).Close()
+                BolClientConnected = False
+                SocketServeur.BeginAccept(New AsyncCallback(AddressOf connexionClientsCallback), SocketServeur)
+            End If
         Catch ex As ObjectDisposedException    ' Stop closed the listening socket as the client left
         End Try
     End Sub
@@ -316,7 +323,9 @@ Public Class ClsServeurTCP
 
     Private Sub HorlogeS_Tick(sender As Object, e As EventArgs) Handles HorlogeS.Tick
 
-        Select Case IntNuméroEvenement
+        ' Taken and reset in one step, so a code written by a callback meanwhile waits for the
+        ' next tick.
+        Select Case Threading.Interlocked.Exchange(IntNuméroEvenement, 0)
             Case EnumEvenement.connexionClient
                 RaiseEvent ClientConnecté(EpClient, StrNomClient)
             Case EnumEvenement.DeconnexionClient
@@ -326,9 +335,6 @@ Public Class ClsServeurTCP
                 RaiseEvent Erreur(ExMémoireException, ExMémoireException.TargetSite.ToString)
                 ExMémoireException = Nothing
         End Select
-
-        ' Reset after every tick so each code is raised once.
-        IntNuméroEvenement = 0
     End Sub
 End Class
 End Namespace

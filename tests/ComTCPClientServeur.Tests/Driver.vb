@@ -36,11 +36,11 @@ Public Module Driver
         Pump(100)
     End Sub
 
-    ''' <summary>Start as TCP client, TCP server or UDP to the stand-in on Port; waits for "Stop".</summary>
-    Public Sub Connect(F As Form1, Port As Integer, Optional Udp As Boolean = False, Optional Server As Boolean = False)
+    ''' <summary>Start as TCP client, TCP server or UDP to the stand-in (or Remote) on Port; waits for "Stop".</summary>
+    Public Sub Connect(F As Form1, Port As Integer, Optional Udp As Boolean = False, Optional Server As Boolean = False, Optional Remote As String = Nothing)
         If Udp Then F.SelectionUDP.Checked = True Else F.SelectionTCP.Checked = True
         If Server Then F.SelectionServer.Checked = True Else F.SelectionClient.Checked = True
-        F.BoxRemoteIP.Text = StubIP
+        F.BoxRemoteIP.Text = If(Remote, StubIP)
         F.BoxRemotePort.Text = Port.ToString
         If F.BoxLocalPort.Text = "" Then F.BoxLocalPort.Text = Port.ToString
         F.BtStart.PerformClick()

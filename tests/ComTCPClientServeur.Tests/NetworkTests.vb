@@ -16,6 +16,31 @@ Public Class NetworkTests
         Pump(100)
     End Sub
 
+    ''' <summary>A device on this side of the link: answers each datagram to Local with
+    ''' Repondre(request), on a background thread, until it is closed.</summary>
+    Private Shared Function Appareil(Local As IPEndPoint, Repondre As Func(Of Byte(), Byte())) As UdpClient
+        Dim U As New UdpClient(Local)
+        Dim Fil As New Thread(Sub()
+                                  Try
+                                      Do
+                                          Dim De As New IPEndPoint(IPAddress.Any, 0)
+                                          Dim R = Repondre(U.Receive(De))
+                                          U.Send(R, R.Length, De)
+                                      Loop
+                                  Catch ex As Exception
+                                  End Try
+                              End Sub) With {.IsBackground = True}
+        Fil.Start()
+        Return U
+    End Function
+
+    ''' <summary>A FINS node at the program's own address: each command is answered with its MRC/SRC
+    ''' followed by what Donnees gives for it (end code, data).</summary>
+    Private Shared Function NoeudFins(IP As String, Donnees As Func(Of Byte(), Byte())) As UdpClient
+        Return Appareil(New IPEndPoint(IPAddress.Parse(IP), 9600),
+                        Function(C) New Byte() {&HC0, 0, 2, C(6), C(7), C(8), C(3), C(4), C(5), C(9), C(10), C(11)}.Concat(Donnees(C)).ToArray())
+    End Function
+
     ''' <summary>The tree menu's Click, as a click on the menu raises it.</summary>
     Private Shared Sub ClickMenu(F As Form1)
         Clic(F.CMS)
@@ -84,21 +109,8 @@ Public Class NetworkTests
     <Fact>
     Public Sub FinsEndCodeReachesTheTree()
         Dim F = OpenForm()
-        ' A FINS node on this side of the link that supports no command: it answers each one with
-        ' its MRC/SRC and end code 0401.
-        Dim Noeud As New UdpClient(New IPEndPoint(IPAddress.Parse(F.ListInterface.Text), 9600))
-        Dim Fil As New Thread(Sub()
-                                  Try
-                                      Do
-                                          Dim De As New IPEndPoint(IPAddress.Any, 0)
-                                          Dim C = Noeud.Receive(De)
-                                          Dim R As Byte() = {&HC0, 0, 2, C(6), C(7), C(8), C(3), C(4), C(5), C(9), C(10), C(11), 4, 1}
-                                          Noeud.Send(R, R.Length, De)
-                                      Loop
-                                  Catch ex As Exception
-                                  End Try
-                              End Sub) With {.IsBackground = True}
-        Fil.Start()
+        ' A FINS node that supports no command: it answers each one with end code 0401.
+        Dim Noeud = NoeudFins(F.ListInterface.Text, Function(C) New Byte() {4, 1})
         Try
             Dim Dernier = F.ListInterface.Text.Split("."c)(3)
             Browse(F, Remote:=True, IPmin:=Dernier, IPmax:=Dernier)
@@ -108,6 +120,49 @@ Public Class NetworkTests
             Assert.Contains("Status: [0401]", Textes(Dev.Nodes("FINS"))(2))
         Finally
             Noeud.Close()
+            CloseForm(F)
+        End Try
+    End Sub
+
+    ''' <summary>Controller status (06 01) with the top bit of the fatal and of the non-fatal word set.</summary>
+    <Fact>
+    Public Sub FinsStatusWordsWithTheirTopBitAreDecoded()
+        Dim F = OpenForm()
+        ' Run mode; fatal 8000 (memory error), non-fatal 8010 (battery error); other commands 0401.
+        Dim Noeud = NoeudFins(F.ListInterface.Text, Function(C) If(C(10) = 6 AndAlso C(11) = 1, New Byte() {0, 0, 1, 4, &H80, 0, &H80, &H10, 0, 0}, New Byte() {4, 1}))
+        Try
+            Dim Dernier = F.ListInterface.Text.Split("."c)(3)
+            Browse(F, Remote:=True, IPmin:=Dernier, IPmax:=Dernier)
+            Assert.Contains("Status: RUN mode, Run", Textes(F.NodeTree.Nodes(F.ListInterface.Text).Nodes("FINS")))
+            Assert.Contains("Fatal error - memory error", F.Editeur.Text)
+            Assert.Contains("Non Fatal error - Battery error", F.Editeur.Text)
+        Finally
+            Noeud.Close()
+            CloseForm(F)
+        End Try
+    End Sub
+
+    ''' <summary>A device that answers only ListIdentity (broadcast), with status 0134: bit 8, a minor
+    ''' recoverable fault, gives the warning icon.</summary>
+    <Fact>
+    Public Sub ListIdentityStatusSetsTheDeviceIcon()
+        Dim F = OpenForm()
+        Dim EIP = Appareil(New IPEndPoint(IPAddress.Any, 44818),
+                           Function(C)
+                               ' Header (command 63), item 000C: vendor at 48, status at 56, name from 62.
+                               Dim R(69) As Byte
+                               R(0) = &H63 : R(2) = 46 : R(24) = 1 : R(26) = &HC : R(28) = 40
+                               R(48) = 47 : R(56) = &H34 : R(57) = 1 : R(62) = 7
+                               Text.Encoding.ASCII.GetBytes("FH-1050").CopyTo(R, 63)
+                               Return R
+                           End Function)
+        Try
+            Browse(F, Remote:=False)
+            Dim Dev = F.NodeTree.Nodes(F.ListInterface.Text)
+            Assert.Equal(F.ListInterface.Text & ": FH-1050", Dev.Text)
+            Assert.Equal(2, Dev.ImageIndex)
+        Finally
+            EIP.Close()
             CloseForm(F)
         End Try
     End Sub
@@ -139,6 +194,10 @@ Public Class NetworkTests
             Assert.Equal("Network", F.TabC.SelectedTab.Name)
             Assert.Contains("Tag  : Counter" & vbCrLf & "Type : ", F.Editeur.Text)
             Assert.Contains("value: 04D2 ", F.Editeur.Text)
+            ' A TIME value of 18 hours, in nanoseconds
+            F.NodeTree.SelectedNode = Tags.Nodes.Add("PowerOnTime")
+            ClickMenu(F)
+            Assert.Contains("value: 0d18h0m0s0.000 ", F.Editeur.Text)
         Finally
             CloseForm(F)
         End Try

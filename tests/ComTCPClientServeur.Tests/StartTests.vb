@@ -70,12 +70,41 @@ Public Class ConnectionTests
             SelectTab(F, "Terminal")
             F.BoxLocalPort.Text = "8100"
             Connect(F, 8000, Server:=True)
+            ' A client that resets its connection leaves the server free for the next one.
+            Using R As New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp) With {.LingerState = New LingerOption(True, 0)}
+                R.Connect(F.ListInterface.Text, 8100)
+                Assert.True(WaitFor(Function() F.BoxRemotePort.Text = CType(R.LocalEndPoint, IPEndPoint).Port.ToString))
+            End Using
             Using C As New TcpClient()
                 C.Connect(F.ListInterface.Text, 8100)
-                Assert.True(WaitFor(Function() F.BoxRemotePort.Text = CType(C.Client.LocalEndPoint, IPEndPoint).Port.ToString))
+                Assert.True(WaitFor(Function() F.BoxRemotePort.Text = CType(C.Client.LocalEndPoint, IPEndPoint).Port.ToString), F.BoxReport.Text)
             End Using
         Finally
             CloseForm(F)
+        End Try
+    End Sub
+
+    ''' <summary>A reset leaves its error for the server's next tick; a call that fails before that tick
+    ''' reports its own error at once, and the reset's still follows.</summary>
+    <Fact>
+    Public Sub ServerReportsAResetAfterAFailedCall()
+        Dim S As New ComTCP.ClsServeurTCP()
+        Dim Erreurs As New List(Of String)
+        AddHandler S.Erreur, Sub(ex, Lieu) Erreurs.Add(ex.GetType().Name)
+        Try
+            Assert.True(S.SubDemarrerServeur("127.0.0.1", 8102))
+            ' Nothing pumps messages until the failed call, so the tick cannot run before it.
+            Dim Fin As Date = Now.AddSeconds(5)
+            Using R As New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp) With {.LingerState = New LingerOption(True, 0)}
+                R.Connect("127.0.0.1", 8102)
+                Do Until S.Connected = "True" OrElse Now > Fin : Thread.Sleep(5) : Loop
+            End Using
+            Do Until S.Msg.StartsWith("ERROR") OrElse Now > Fin : Thread.Sleep(5) : Loop
+            S.SubDemarrerServeur("x", 8102)
+            Assert.True(WaitFor(Function() Erreurs.Count = 2, 2000), String.Join(", ", Erreurs))
+            Assert.Equal({"FormatException", "SocketException"}, Erreurs)
+        Finally
+            S.SubArreterServeur()
         End Try
     End Sub
 
@@ -87,6 +116,41 @@ Public Class ConnectionTests
             F.BoxLocalPort.Text = "8001"
             Connect(F, 8000, Udp:=True)
             Assert.Contains("Opening UDP port 8001", F.BoxReport.Text)
+        Finally
+            CloseForm(F)
+        End Try
+    End Sub
+
+    ''' <summary>A datagram to a port where nothing listens comes back as port unreachable; the
+    ''' program still receives the next datagram from there.</summary>
+    <Fact>
+    Public Sub UdpKeepsReceivingAfterAPortUnreachable()
+        Dim F = OpenForm()
+        Try
+            SelectTab(F, "Terminal")
+            F.BoxLocalPort.Text = "8003"
+            Connect(F, 8004, Udp:=True, Remote:=F.ListInterface.Text)
+            F.ListTerm.Text = "AB"
+            F.Bt_SendTerm.PerformClick()
+            Pump(500)
+            Using Pair As New UdpClient(New IPEndPoint(IPAddress.Parse(F.ListInterface.Text), 8004))
+                Pair.Send({&H58, &H59}, 2, New IPEndPoint(IPAddress.Parse(F.ListInterface.Text), 8003))
+                Assert.True(WaitFor(Function() F.Editeur.Text.Contains("-->: XY")), F.Editeur.Text)
+            End Using
+        Finally
+            CloseForm(F)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TimeoutBoxFallsBackFromANegativeValue()
+        Dim F = OpenForm()
+        Try
+            F.BoxTimeout.Text = "-5"
+            Assert.Equal("500", F.BoxTimeout.Text)
+            Assert.Equal(500, F.TimeOut.Interval)
+            F.BoxTimeout.Text = "700ms"
+            Assert.Equal(700, F.TimeOut.Interval)
         Finally
             CloseForm(F)
         End Try
