@@ -106,7 +106,7 @@ Public Class ClsClientTCP
             IntPortLocal = CType(Client.LocalEndPoint, IPEndPoint).Port
             BolConnected = True
             Msg = "Connected to " & EpServeur.Address.ToString & ":" & EpServeur.Port & " from local port " & IntPortLocal
-            IntNuméroEvenement = 2
+            IntNuméroEvenement = EnumEvenement.connexionServeur
             Client.BeginReceive(TabBytBufferReception, 0, TabBytBufferReception.Length, SocketFlags.None,
                                 New AsyncCallback(AddressOf ReceptionMessageCallback), Client)
         Catch ex As Exception
@@ -156,7 +156,7 @@ Public Class ClsClientTCP
     Private Sub MémoriserErreur(ex As Exception)
         Msg = "ERROR: " & ex.Message
         ExMémoireException = ex
-        IntNuméroEvenement = 10
+        IntNuméroEvenement = EnumEvenement.Erreur
     End Sub
 
     'Delegates

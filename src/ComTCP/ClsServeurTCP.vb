@@ -222,14 +222,13 @@ Public Class ClsServeurTCP
                 BolClientConnected = True
                 Msg = "Client " + EpClient.Address.ToString + " connected to " & EpClient.Port
                 StrNomClient = EpClient.Address.ToString
-                ' Matches EnumEvenement.connexionClient. ClientConnecté is raised on the next
-                ' tick.
-                IntNuméroEvenement = 2
+                ' ClientConnecté is raised on the next tick.
+                IntNuméroEvenement = EnumEvenement.connexionClient
             End If
         Catch ex As SocketException
             Msg = "ERROR: " & ex.Message
             ExMémoireException = ex
-            IntNuméroEvenement = 10
+            IntNuméroEvenement = EnumEvenement.Erreur
         End Try
     End Sub
     'Réception de message :
@@ -267,14 +266,14 @@ Public Class ClsServeurTCP
                 Client.Close()
 
 
-                IntNuméroEvenement = 5
+                IntNuméroEvenement = EnumEvenement.DeconnexionClient
                 SocketServeur.BeginAccept(New AsyncCallback(AddressOf connexionClientsCallback), SocketServeur)
             End If
         Catch ex As SocketException
             Msg = "ERROR: " & ex.Message
             ' The exception is kept for the timer, which raises Erreur with it and then clears it.
             ExMémoireException = ex
-            IntNuméroEvenement = 10
+            IntNuméroEvenement = EnumEvenement.Erreur
             ' Connection reset by the client: close it and wait for a new client.
             If BolServeurEnRoute AndAlso Not FermetureSocketClientEnCours Then
                 CType(asyncResult.AsyncState, Socket).Close()
@@ -297,7 +296,7 @@ Public Class ClsServeurTCP
         Catch ex As SocketException
             Msg = "ERROR: " & ex.Message
             ExMémoireException = ex
-            IntNuméroEvenement = 10
+            IntNuméroEvenement = EnumEvenement.Erreur
         End Try
     End Sub
 
