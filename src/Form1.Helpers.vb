@@ -94,19 +94,15 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Get_DA1fromIP(ByVal ipaddr As String)
-        Dim ipad As System.Net.IPAddress
-        ipad = IPAddress.Parse(ipaddr)
-        DA1.Tag = ipad.GetAddressBytes(3).ToString
-        Tip.SetToolTip(DA1, CType(DA1.Tag, String))
-        DA1.Text = ToHex(CType(DA1.Tag, String), 2)
+        DA1.Tag = IPAddress.Parse(ipaddr).GetAddressBytes(3).ToString
+        Tip.SetToolTip(DA1, DA1.Tag)
+        DA1.Text = ToHex(DA1.Tag, 2)
 
     End Sub
     Private Sub Get_SA1fromIP(ByVal ipaddr As String)
-        Dim ipad As System.Net.IPAddress
-        ipad = IPAddress.Parse(ipaddr)
-        SA1.Tag = ipad.GetAddressBytes(3).ToString
-        Tip.SetToolTip(SA1, CType(SA1.Tag, String))
-        SA1.Text = ToHex(CType(SA1.Tag, String), 2)
+        SA1.Tag = IPAddress.Parse(ipaddr).GetAddressBytes(3).ToString
+        Tip.SetToolTip(SA1, SA1.Tag)
+        SA1.Text = ToHex(SA1.Tag, 2)
     End Sub
 
     '' ichecked uniquement si tabpage visible
@@ -469,16 +465,16 @@ Partial Public Class Form1
                 If OptionRemote.Checked Then Exit Sub
                 ' The first three octets of the chosen local address are copied into the network
                 ' fields.
-                BoxIP0.Text = CStr(ipad.GetAddressBytes(0))
-                BoxIP1.Text = CStr(ipad.GetAddressBytes(1))
-                BoxIP2.Text = CStr(ipad.GetAddressBytes(2))
+                BoxIP0.Text = ipad.GetAddressBytes(0)
+                BoxIP1.Text = ipad.GetAddressBytes(1)
+                BoxIP2.Text = ipad.GetAddressBytes(2)
             Case "FINS"
                 ' The fourth byte is converted to its decimal text, then to two hex digits.
-                SA1.Text = ToHex(CType(ipad.GetAddressBytes(3), String), 2)
+                SA1.Text = ToHex(ipad.GetAddressBytes(3), 2)
         End Select
         ' This only changes the in-memory setting. It is written to disk at the next
         ' My.Settings.Save.
-        My.Settings.SelectedInterface = CStr(ListInterface.SelectedIndex)
+        My.Settings.SelectedInterface = ListInterface.SelectedIndex
     End Sub
     ''''''''''''''''''''''''''''''ICMP ping sur la machine distante "????????????????????????????"''''''''''''''''''''''''
     Private Sub LabPing_Click(sender As Object, e As EventArgs) Handles LabPing.Click

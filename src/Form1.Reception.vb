@@ -140,8 +140,7 @@ Partial Public Class Form1
 
     Private Sub BoxRemoteIP_Leave(sender As Object, e As EventArgs) Handles BoxRemoteIP.Leave
         Try
-            Dim ip As IPAddress = IPAddress.Parse(BoxRemoteIP.Text)
-            BoxRemoteIP.Text = ip.ToString
+            BoxRemoteIP.Text = IPAddress.Parse(BoxRemoteIP.Text).ToString
             LabPing.ForeColor = Color.Silver
         Catch ex As Exception
 
@@ -179,8 +178,7 @@ Partial Public Class Form1
         ' thread with the same arguments, and Return keeps the timers and the buffer code from
         ' also running on the calling thread.
         If Editeur.InvokeRequired Then
-            Dim DlgTCPDataReceive As New DlgTCPDataReceiveCallback(AddressOf TCPdataReceived)
-            Invoke(DlgTCPDataReceive, New Object() {InfosClient, Rcv})
+            Invoke(New DlgTCPDataReceiveCallback(AddressOf TCPdataReceived), New Object() {InfosClient, Rcv})
             Return
         Else
             TimeOut.Enabled = False
@@ -247,8 +245,7 @@ Partial Public Class Form1
     ''' <summary>Données Reçues - Envoi d'un délégué pour accepter le BeginInvoke</summary>
     Private Sub ServerTCPReceiveData(ByVal InfosClient As System.Net.IPEndPoint, ByVal Rcv As Byte()) Handles ServeurTCP.DonnéesReçues
         If Editeur.InvokeRequired Then
-            Dim DlgTCPDataReceive As New DlgTCPDataReceiveCallback(AddressOf ServerTCPReceiveData)
-            Invoke(DlgTCPDataReceive, New Object() {InfosClient, Rcv})
+            Invoke(New DlgTCPDataReceiveCallback(AddressOf ServerTCPReceiveData), New Object() {InfosClient, Rcv})
             Exit Sub
         Else
             TimeOut.Enabled = False
@@ -293,29 +290,28 @@ Partial Public Class Form1
 
     'Transfert sur le prochain champs IP
     Private Sub BoxIP0_KeyDown(sender As Object, e As KeyEventArgs) Handles BoxIP0.KeyDown
-        ' KeyValue 110 is the keypad decimal key. It is suppressed so the dot is not typed and
-        ' focus moves to the next field.
-        If e.KeyValue = 110 Then
+        ' The keypad decimal key is suppressed so the dot is not typed and focus moves to the next
+        ' field.
+        If e.KeyValue = Keys.Decimal Then
             e.SuppressKeyPress = True
             BoxIP1.Focus()
         End If
     End Sub
     Private Sub BoxIP1_KeyDown(sender As Object, e As KeyEventArgs) Handles BoxIP1.KeyDown
-        If e.KeyValue = 110 Then
+        If e.KeyValue = Keys.Decimal Then
             e.SuppressKeyPress = True
             BoxIP2.Focus()
         End If
     End Sub
     Private Sub BoxIP2_KeyDown(sender As Object, e As KeyEventArgs) Handles BoxIP2.KeyDown
-        If e.KeyValue = 110 Then
+        If e.KeyValue = Keys.Decimal Then
             e.SuppressKeyPress = True
             IPmin.Focus()
         End If
     End Sub
 
     Private Sub Ipmin_KeyDown(sender As Object, e As KeyEventArgs) Handles IPmin.KeyDown
-        ' 13 is Enter.
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             IPmax.Focus()
         End If

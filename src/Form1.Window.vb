@@ -157,7 +157,6 @@ Partial Public Class Form1
     ''' layout rule for a tab must live here.
     ''' </summary>
     Private Sub Form1_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd, Me.SizeChanged
-        Dim CurrentTab As String
         Try
             TabC.Width = Me.Width - ComBox.Width - 60
             Editeur.Height = Me.Height - 310
@@ -175,8 +174,7 @@ Partial Public Class Form1
             LabHelp.Left = Me.Width - 54
             LabNewVersion.Left = Me.Width - 80
             BarOnLine.Width = Me.Width - ComBox.Width - 60
-            CurrentTab = TabC.SelectedTab.Name
-            Select Case CurrentTab
+            Select Case TabC.SelectedTab.Name
                 Case "Network"
                     Editeur.Width = Me.Width - NodeTree.Width - ComBox.Width - 78
                     NodeTree.Height = Editeur.Height
