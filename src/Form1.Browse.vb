@@ -17,7 +17,7 @@ Partial Public Class Form1
     ''' steps.
     ''' </summary>
     Private Sub Bt_Browse_Click(sender As Object, e As EventArgs) Handles Bt_Browse.Click
-        Dim GetDevice As EipDevice
+        Dim EipAttribut As EipDevice
         Dim cmd As String
         Dim cmd_byte() As Byte
         Dim MyNode As Integer = 0
@@ -105,25 +105,25 @@ Partial Public Class Form1
                 If Browsing = False Then GoTo SortieScan
 
                 '%%% Check EtherNet/IP
-                GetDevice = Get_AttributAll(NewIP)
-                If GetDevice.VendorID = 47 Or GetDevice.VendorID = 940 Then
+                EipAttribut = Get_AttributAll(NewIP)
+                If EipAttribut.VendorID = 47 Or EipAttribut.VendorID = 940 Then
                     Device(i).EIP = True
                     If Device(i).FINS = False Then
-                        NodeTree.Nodes.Add(NewIP & ": " & GetDevice.ProductName)
+                        NodeTree.Nodes.Add(NewIP & ": " & EipAttribut.ProductName)
                         MyNode = NodeTree.Nodes.Count - 1
-                        Device(i).Model = GetDevice.ProductName
+                        Device(i).Model = EipAttribut.ProductName
                         NodeTree.Nodes(MyNode).Tag = Device(i).Model
                         NodeTree.Nodes(MyNode).Name = NewIP
-                        NodeTree.Nodes(MyNode).Text = NewIP & ": " & GetDevice.ProductName
+                        NodeTree.Nodes(MyNode).Text = NewIP & ": " & EipAttribut.ProductName
                     ElseIf NodeTree.Nodes(MyNode).Tag = "" Or NodeTree.Nodes(MyNode).Tag = "Unknown" Then
-                        Device(i).Model = GetDevice.ProductName
+                        Device(i).Model = EipAttribut.ProductName
                         NodeTree.Nodes(MyNode).Tag = Device(i).Model
-                        NodeTree.Nodes(MyNode).Text = NewIP & ": " & GetDevice.ProductName
+                        NodeTree.Nodes(MyNode).Text = NewIP & ": " & EipAttribut.ProductName
                     End If
 
                     NodeTree.Nodes(MyNode).ImageIndex = GetEipStatus(NewIP, Device(i).Model)
                     NodeTree.Nodes(MyNode).SelectedImageIndex = NodeTree.Nodes(MyNode).ImageIndex
-                    AddEip(MyNode, GetDevice.ProductName.Substring(0, 3), GetDevice.VendorID)
+                    AddEip(MyNode, EipAttribut.ProductName.Substring(0, 3), EipAttribut.VendorID)
                 End If
                 NodeTree.Nodes(MyNode).Expand()
             Next i
@@ -205,15 +205,13 @@ Partial Public Class Form1
 
             Dim pingSender As Ping
             Dim options As PingOptions
-            Dim data As String
             Dim buffer() As Byte
             Dim IPnum As Integer
             pingSender = New Ping
             ' TTL 200 with the Don't Fragment flag set.
             options = New PingOptions(200, True)
-            data = "Ping sent by Etherway"
-            buffer = System.Text.Encoding.ASCII.GetBytes(data)
-            Dim DevEIP As String = String.Empty
+            buffer = System.Text.Encoding.ASCII.GetBytes("Ping sent by Etherway")
+            Dim DevModbus As String = String.Empty
             Dim DevName As String = String.Empty
             Try
 
@@ -264,20 +262,20 @@ Partial Public Class Form1
                                 End If
 
                                 '%%% Check EtherNet/IP
-                                GetDevice = Get_AttributAll(NewIP)
+                                EipAttribut = Get_AttributAll(NewIP)
                                 ' Any nonzero vendor ID counts here. The broadcast mode accepts
                                 ' only 47 or 940.
-                                If GetDevice.VendorID Then
+                                If EipAttribut.VendorID Then
                                     Device(i).EIP = True
-                                    DevName = GetDevice.ProductName
+                                    DevName = EipAttribut.ProductName
                                     If Device(i).Model = "" Or Device(i).Model = "Unknown" Then
                                         Device(i).Model = DevName
                                         NodeTree.Nodes(MyNode).Text += DevName
                                         NodeTree.Nodes(MyNode).Tag = DevName
                                     End If
-                                    If GetDevice.VendorID = 47 Then
+                                    If EipAttribut.VendorID = 47 Then
                                         NodeTree.Nodes(MyNode).ImageIndex = 1
-                                        Dim Stat As Integer = GetEipStatus(NewIP, GetDevice.ProductName)
+                                        Dim Stat As Integer = GetEipStatus(NewIP, EipAttribut.ProductName)
                                         ' Keeps the higher of 1 and the queried index. A failed
                                         ' query returns 0 and leaves 1.
                                         If Stat > NodeTree.Nodes(MyNode).ImageIndex Then
@@ -285,22 +283,22 @@ Partial Public Class Form1
                                         End If
                                     Else
                                         NodeTree.Nodes(MyNode).ImageIndex = 6
-                                        If CLng("&H" & GetDevice.Status) And 256 Or CLng("&H" & GetDevice.Status) And 512 Then
+                                        If CLng("&H" & EipAttribut.Status) And 256 Or CLng("&H" & EipAttribut.Status) And 512 Then
                                             NodeTree.Nodes(MyNode).ImageIndex = 2
                                         End If
-                                        If CLng("&H" & GetDevice.Status) And 512 Or CLng("&H" & GetDevice.Status) And 1024 Then
+                                        If CLng("&H" & EipAttribut.Status) And 512 Or CLng("&H" & EipAttribut.Status) And 1024 Then
                                             NodeTree.Nodes(MyNode).ImageIndex = 3
                                         End If
                                     End If
                                     NodeTree.Nodes(MyNode).SelectedImageIndex = NodeTree.Nodes(MyNode).ImageIndex
-                                    AddEip(MyNode, DevName.Substring(0, 3), GetDevice.VendorID)
+                                    AddEip(MyNode, DevName.Substring(0, 3), EipAttribut.VendorID)
                                 End If
                                 Application.DoEvents()
                                 If Browsing = False Then GoTo SortieScan
                                 '%%% Check Modbus/TCP
-                                DevEIP = ExploreModbus(NewIP)
+                                DevModbus = ExploreModbus(NewIP)
                                 ' A non-empty result is taken as a Modbus/TCP answer.
-                                If Not DevEIP = "" Then
+                                If Not DevModbus = "" Then
                                     NodeTree.Nodes(MyNode).Nodes.Add("Modbus")
                                     Dim j As Integer = NodeTree.Nodes(MyNode).Nodes.Count - 1
                                     NodeTree.Nodes(MyNode).Nodes(j).Name = "Modbus"
@@ -309,8 +307,8 @@ Partial Public Class Form1
                                     ' An empty model means neither the FINS nor the EtherNet/IP
                                     ' probe named the device.
                                     If Device(i).Model = "" Then
-                                        NodeTree.Nodes(MyNode).Text += DevEIP
-                                        NodeTree.Nodes(MyNode).Tag = DevEIP
+                                        NodeTree.Nodes(MyNode).Text += DevModbus
+                                        NodeTree.Nodes(MyNode).Tag = DevModbus
                                         NodeTree.Nodes(MyNode).ImageIndex = 6
                                     End If
                                 End If
@@ -375,7 +373,6 @@ SortieScan:
     ''' </summary>
     Private Function GetEipStatus(ipAddr As String, model As String) As Integer
         Dim Status As Integer
-        Dim reponse As String = String.Empty
         Dim cmd As String = String.Empty
 
         Select Case model.Substring(0, 2)

@@ -145,7 +145,6 @@ Partial Public Class Form1
     Private Sub CloseEipSession()
         If clientTCP.Connected = True Then
             Dim msg As String
-            SenderID += 0
             EIPSender.Text = "0000000000000000"
             ' Header-only UnRegisterSession frame: 8 + 8 + 32 hex chars = 24 bytes, with a length
             ' field of 0.
@@ -334,19 +333,15 @@ suite:
         ' interface handle, timeout and address/data items, then service and reserved at 40–41.
         ' Any nonzero value is looked up as an error text.
         If Recv(42) Then
-            Dim ercod As String
-            ercod = GetCIPErrStatus(Recv(42).ToString("X2"))
-            Editeur.AppendText("[!]: " & ercod & vbCrLf)
+            Editeur.AppendText("[!]: " & GetCIPErrStatus(Recv(42).ToString("X2")) & vbCrLf)
         End If
 sortie:
     End Sub
 
     Private Sub GetRequestResult(ByVal rep)
-        Dim requestlg As Integer
-        requestlg = Recv.Count
         ' Attribute data starts at byte 44, so fewer than 45 bytes means there is no value to
         ' decode.
-        If requestlg < 45 Then
+        If Recv.Count < 45 Then
             Editeur.AppendText("[!]: Error or Command not supported" & vbCrLf)
             Exit Sub
         End If
@@ -369,21 +364,21 @@ sortie:
             Case "05"
                 Editeur.AppendText("[!]: Status: " & Val("&h" & SwapHexBytes(rep.substring(88, 4))).ToString & vbCrLf)
             Case "06"
-                Editeur.AppendText("[!]: Serial Number: " & CStr(Val("&h" & SwapHexBytes(rep.substring(88, 8)))) & vbCrLf)
+                Editeur.AppendText("[!]: Serial Number: " & Val("&h" & SwapHexBytes(rep.substring(88, 8))) & vbCrLf)
             Case "08"
-                Dim s As String = SwapHexBytes(rep.substring(88, 8))
+                Dim ipaddr As String = SwapHexBytes(rep.substring(88, 8))
                 Dim subnet As String = SwapHexBytes(rep.substring(96, 8))
                 Dim gateway As String = SwapHexBytes(rep.substring(104, 8))
-                Editeur.AppendText("[!]: Ethernet info: IP=" & s & " mask=" & subnet & " Gateway=" & gateway & vbCrLf)
+                Editeur.AppendText("[!]: Ethernet info: IP=" & ipaddr & " mask=" & subnet & " Gateway=" & gateway & vbCrLf)
             Case "09"
-                Editeur.AppendText("[!]: PLC Mode: " & CStr(Val("&h" & rep.substring(88, 2))) & vbCrLf)
+                Editeur.AppendText("[!]: PLC Mode: " & Val("&h" & rep.substring(88, 2)) & vbCrLf)
             Case "10"
-                Editeur.AppendText("[!]: PLC Model: " & CStr(Val("&h" & rep.substring(88, 2))) & vbCrLf)
+                Editeur.AppendText("[!]: PLC Model: " & Val("&h" & rep.substring(88, 2)) & vbCrLf)
             Case "07"
                 ' Recv(44) is the length byte of the short string; the name follows it.
-                Dim nl(Recv(44) - 1) As Byte
-                Array.Copy(Recv, 45, nl, 0, nl.Count)
-                Editeur.AppendText("[!]: Product Name: " & ASCII.GetString(nl) & vbCrLf)
+                Dim EIPname(Recv(44) - 1) As Byte
+                Array.Copy(Recv, 45, EIPname, 0, EIPname.Count)
+                Editeur.AppendText("[!]: Product Name: " & ASCII.GetString(EIPname) & vbCrLf)
         End Select
     End Sub
 

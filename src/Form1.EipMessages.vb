@@ -319,7 +319,6 @@ Partial Public Class Form1
     End Function
     Private Sub GetTagValue(TagName As String)
         Dim typeAttribut As String
-        Dim tmpReadTagValue(1) As String
         Dim readTagValue(1) As String
         Dim valLength As Integer
         Dim nbTagValue As Integer
@@ -336,7 +335,7 @@ Partial Public Class Form1
         If Recv.Length < 46 Then Return
         ' This is Recv(38) minus 6, clamped to the bytes after offset 46. For example, Recv(38) =
         ' 10 with a 50-byte reply gives 4. Every decoder below stays within this length.
-        valLength = Math.Max(0, Math.Min(CInt(Recv(38)) - 6, Recv.Length - 46))
+        valLength = Math.Max(0, Math.Min(Recv(38) - 6, Recv.Length - 46))
         nbTagValue = 1
 
         ' This Select only names the type. Codes listed here without a name, such as &HCC, leave
@@ -499,7 +498,7 @@ Partial Public Class Form1
                 nbTagValue = 1
                 ' Byte 46 is the character count and the text starts at 48, clamped to the reply.
                 ' A count of 0 prints "NULL".
-                valLength = If(Recv.Length > 47, Math.Min(CInt(Recv(46)), Recv.Length - 48), 0)
+                valLength = If(Recv.Length > 47, Math.Min(Recv(46), Recv.Length - 48), 0)
                 If valLength > 0 Then
                     toConvBuff = New Byte(0 To valLength - 1) {}
                     System.Array.Copy(Recv, 48, toConvBuff, 0, valLength)

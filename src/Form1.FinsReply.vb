@@ -17,8 +17,6 @@ Partial Public Class Form1
 
     'Click sur le bouton "?" pour donner l'index du Protocol FINS
     Private Sub LabFlecheFins_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabFlecheFins.Click
-        Dim Cod As String
-        Cod = ListFINS.Text
         ' === Launch Form2 (HELP) ============================================================
         Form2.LB.Items.Clear()
         ' Each entry must keep its command starting at column 32, because the selection handler
@@ -93,19 +91,19 @@ Partial Public Class Form1
         Form2.ShowDialog()
         ' Chargement dans la ComboBox ListFINS
         If Commun.Selection <> "" Then
-            Dim [double] As String
+            Dim Example As String
             Dim Index As Integer
             LabFins.Text = Commun.Selection
             ' The help lines put the command example at column 32, right after "ex:", so this
             ' keeps the command and its trailing note. Any line shorter than 32 characters would
             ' throw here.
-            [double] = Commun.Selection.Substring(32)
-            Index = [double].IndexOf(" ")
-            If Index < 0 Then Index = [double].Length
+            Example = Commun.Selection.Substring(32)
+            Index = Example.IndexOf(" ")
+            If Index < 0 Then Index = Example.Length
             ' The command runs up to the first space. For "0401 Change to RUN mode      ex:0401 "
             ' this gives "0401". Lines with no note and no trailing space keep everything after
             ' "ex:".
-            ListFINS.Text = ([double].Substring(0, Index))
+            ListFINS.Text = (Example.Substring(0, Index))
             ListFINS.SelectionLength = 0
             ' This is cleared after use so a later opening does not reload an old choice.
             Commun.Selection = ""
@@ -170,7 +168,6 @@ Partial Public Class Form1
         ' This loop reads indexes 0 to 26, so INB must hold at least 27 entries.
         For i As Integer = 0 To 26
             If Code = INB(i).Code Then
-                Model_INB = INB(i).msg
                 Model_INB = INB(i).msg
                 Exit Function
             End If

@@ -647,7 +647,7 @@ Fin:
                 Dim FinBuf As String = Buf.Substring(18)
                 RegAdd = (DgReg.FirstDisplayedScrollingRowIndex * 10) + CInt(StartAddress.Text)
 
-                For i = 0 To (Math.Min(CInt(Binrep(8)), Binrep.Length - 9) \ 2) * 4 - 1 Step 4
+                For i = 0 To (Math.Min(Binrep(8), Binrep.Length - 9) \ 2) * 4 - 1 Step 4
                     Reg(RegAdd) = CInt("&h" & FinBuf.Substring(i, 4))
                     RegAdd += 1
                 Next
@@ -656,7 +656,7 @@ Fin:
 
                 RegAdd = (DgCoil.FirstDisplayedScrollingRowIndex * 16) + CInt(StartAddress.Text)
 
-                For j As Integer = 1 To Math.Min(CInt(Binrep(8)), Binrep.Length - 9)
+                For j As Integer = 1 To Math.Min(Binrep(8), Binrep.Length - 9)
                     For i = 0 To 7
                         Coil(RegAdd) = IIf(Binrep(8 + j) And 2 ^ i, True, False)
                         RegAdd += 1
