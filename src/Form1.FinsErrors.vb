@@ -302,45 +302,45 @@ Partial Public Class Form1
     Private Sub Check0601Error(DoubleError As String)
         ' DoubleError must hold at least 8 hex digits. The first four are the fatal error word and
         ' the next four are the non-fatal word.
-        Dim ErrCount As Integer
+        Dim ErrorWord As Integer
 
-        ErrCount = Val("&h" + DoubleError.Substring(0, 4) + "&")
+        ErrorWord = Val("&h" + DoubleError.Substring(0, 4) + "&")
         ' One line is written for each set bit, so a single reply can add several lines. In the
         ' fatal word, bits 1 to 5 are not checked and never produce a line.
-        If ErrCount > 0 Then
-            If (ErrCount And 1) <> 0 Then
+        If ErrorWord > 0 Then
+            If (ErrorWord And 1) <> 0 Then
                 ' The label is right-aligned in a 74-character field and the text is padded to 20
                 ' characters, so the error names line up in one column of the log.
                 Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "Watchgdog timer error") & vbCrLf)
             End If
-            If ((ErrCount And &H40) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "FALS error") & vbCrLf)
-            If ((ErrCount And &H80) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "Fatal SFC error") & vbCrLf)
-            If ((ErrCount And &H100) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "Cycle time over") & vbCrLf)
-            If ((ErrCount And &H200) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "program error") & vbCrLf)
-            If ((ErrCount And &H400) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "I/O settingS error") & vbCrLf)
-            If ((ErrCount And &H800) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "I/O point overflow") & vbCrLf)
-            If ((ErrCount And &H1000) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "CPU bus error") & vbCrLf)
-            If ((ErrCount And &H2000) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "duplication error") & vbCrLf)
-            If ((ErrCount And &H4000) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "I/O bus error") & vbCrLf)
-            If ((ErrCount And &H8000) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "memory error") & vbCrLf)
+            If ((ErrorWord And &H40) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "FALS error") & vbCrLf)
+            If ((ErrorWord And &H80) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "Fatal SFC error") & vbCrLf)
+            If ((ErrorWord And &H100) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "Cycle time over") & vbCrLf)
+            If ((ErrorWord And &H200) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "program error") & vbCrLf)
+            If ((ErrorWord And &H400) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "I/O settingS error") & vbCrLf)
+            If ((ErrorWord And &H800) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "I/O point overflow") & vbCrLf)
+            If ((ErrorWord And &H1000) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "CPU bus error") & vbCrLf)
+            If ((ErrorWord And &H2000) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "duplication error") & vbCrLf)
+            If ((ErrorWord And &H4000) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "I/O bus error") & vbCrLf)
+            If ((ErrorWord And &H8000) <> 0) Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Fatal error - ", "memory error") & vbCrLf)
         End If
         ' The non-fatal word is decoded the same way. Only bits 2 to 7, 9 and 11 to 14 are
         ' checked, and any other set bit writes nothing.
-        ErrCount = Val("&h" + DoubleError.Substring(4, 4) + "&")
-        If ErrCount > 0 Then
+        ErrorWord = Val("&h" + DoubleError.Substring(4, 4) + "&")
+        If ErrorWord > 0 Then
             ' These masks are written in decimal. For example, 4 is &H4 and 512 is &H200, which is
             ' bit 9.
-            If (ErrCount And 4) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "momentary power interruption") & vbCrLf)
-            If (ErrCount And 8) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "CPU bus unit setting error") & vbCrLf)
-            If (ErrCount And 16) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "Battery error") & vbCrLf)
-            If (ErrCount And 32) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "sysmac bus error") & vbCrLf)
-            If (ErrCount And 64) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "sysmac bus/2 error") & vbCrLf)
-            If (ErrCount And 128) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "CPU bus Unit error") & vbCrLf)
-            If (ErrCount And 512) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "I/O verification error") & vbCrLf)
-            If (ErrCount And 2048) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "non fatal SFC error") & vbCrLf)
-            If (ErrCount And 4096) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "indirect DM error") & vbCrLf)
-            If (ErrCount And 8192) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "JMP error") & vbCrLf)
-            If (ErrCount And 16384) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "FAL error") & vbCrLf)
+            If (ErrorWord And 4) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "momentary power interruption") & vbCrLf)
+            If (ErrorWord And 8) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "CPU bus unit setting error") & vbCrLf)
+            If (ErrorWord And 16) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "Battery error") & vbCrLf)
+            If (ErrorWord And 32) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "sysmac bus error") & vbCrLf)
+            If (ErrorWord And 64) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "sysmac bus/2 error") & vbCrLf)
+            If (ErrorWord And 128) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "CPU bus Unit error") & vbCrLf)
+            If (ErrorWord And 512) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "I/O verification error") & vbCrLf)
+            If (ErrorWord And 2048) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "non fatal SFC error") & vbCrLf)
+            If (ErrorWord And 4096) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "indirect DM error") & vbCrLf)
+            If (ErrorWord And 8192) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "JMP error") & vbCrLf)
+            If (ErrorWord And 16384) <> 0 Then Editeur.AppendText(String.Format("{0,74}{1,-20}", "Non Fatal error - ", "FAL error") & vbCrLf)
         End If
     End Sub
 

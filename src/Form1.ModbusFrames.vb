@@ -12,7 +12,6 @@ Partial Public Class Form1
         Dim RegAddress As Long
         Dim CoilAddress As Integer
         Dim CoilSum As Integer
-        Dim Reali As Single
         Dim CoilLastAddress As Integer
 
         If OptionModbus.Checked = True Then
@@ -42,8 +41,7 @@ Partial Public Class Form1
                                 ElseIf SelectionReal.Checked Then
                                     If j Mod 2 = 0 Then
                                         Dim byt() As Byte = BitConverter.GetBytes(UInt32.Parse(Reg(RegAddress + j).ToString("X4") & Reg(RegAddress + j + 1).ToString("X4"), NumberStyles.AllowHexSpecifier))
-                                        Reali = BitConverter.ToSingle(byt, 0)
-                                        DgReg(j, i).Value = Reali.ToString
+                                        DgReg(j, i).Value = BitConverter.ToSingle(byt, 0).ToString
                                         DgReg(j + 1, i).Value = ""
                                     End If
                                 End If
@@ -228,8 +226,7 @@ Partial Public Class Form1
         If Selection <> "" Then
             LabModbus.Text = Selection
             Dim trame As String = Selection.Substring(38)
-            Dim pos As Integer = trame.IndexOf(" ")
-            ListModbus.Text = trame.Substring(0, pos)
+            ListModbus.Text = trame.Substring(0, trame.IndexOf(" "))
             ListModbus.SelectionLength = 0
             Selection = ""
         End If
@@ -610,11 +607,9 @@ Fin:
 
         Horodate()
         Dim TextSplit As String = String.Empty
-        Dim noLF As String = String.Empty
         Editeur.AppendText("<--: ")
-        noLF = reponse_finale
-        For i = 1 To noLF.Length Step 2
-            TextSplit = TextSplit & Mid(noLF, i, 2) & " "
+        For i = 1 To reponse_finale.Length Step 2
+            TextSplit = TextSplit & Mid(reponse_finale, i, 2) & " "
         Next
         Editeur.AppendText(TextSplit & vbCrLf)
 
@@ -624,15 +619,15 @@ Fin:
 
         Dim Buf As String
         Dim TransID As String
-        Dim UID As Integer
+        Dim long_donnees As Integer
 
         Buf = arByteToHex(Binrep)
         TransID = Strings.Left(Buf, 4)
-        If Binrep.Length > 5 Then UID = Binrep(4) * 255 + Binrep(5)
+        If Binrep.Length > 5 Then long_donnees = Binrep(4) * 255 + Binrep(5)
 
         If TransID = "F00D" Then
 
-            If Binrep.Length < 9 OrElse (((Binrep.Length - 6) <> UID) Or Binrep(7) = &H83 Or Binrep(7) = &H84) Then
+            If Binrep.Length < 9 OrElse (((Binrep.Length - 6) <> long_donnees) Or Binrep(7) = &H83 Or Binrep(7) = &H84) Then
                 LabMonitor.Text = "Error"
                 Exit Sub
             End If
@@ -671,7 +666,7 @@ Fin:
 
             Editeur.AppendText("-->: " & arByteToHexSpace(Recv) & vbCrLf)
 
-            If (Binrep.Length - 6) <> UID Then
+            If (Binrep.Length - 6) <> long_donnees Then
                 Editeur.AppendText("[!]: Incorrect number of bytes received according to the MBAP Header" & vbCrLf)
                 Exit Sub
             End If
