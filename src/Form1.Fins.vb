@@ -118,7 +118,7 @@ Partial Public Class Form1
         Dim trame As String = fins
         If SelectionTCP.Checked Then
             ' FINS/TCP: "FINS", length (command + error code + FINS frame), command 2 (frame send), error code
-            BoxLength.Text = ToHex(CStr(8 + fins.Length \ 2), 8)
+            BoxLength.Text = ToHex(8 + fins.Length \ 2, 8)
             trame = TextBox2.Text & BoxLength.Text & TextBox3.Text & TextBox4.Text & fins
         End If
         Horodate()
@@ -139,7 +139,7 @@ Partial Public Class Form1
         Dim t As String = ListFINS.Text.ToUpper
         If t.Length Mod 2 = 0 And FilterBinary(t) = t Then
             ListFINS.ForeColor = Color.White
-            BoxLength.Text = ToHex(CStr(8 + 10 + t.Length \ 2), 8)
+            BoxLength.Text = ToHex(8 + 10 + t.Length \ 2, 8)
         Else
             ListFINS.ForeColor = Color.Red
         End If

@@ -20,7 +20,7 @@ Partial Public Class Form1
         If TransID = &HF00D Then TransID += 1
         BoxTransID.Text = TransID.ToString("X4")
         BoxProtocID.Text = ToHex("&h" & BoxProtocID.Text, 4)
-        BoxMBAPlength.Text = ToHex(CStr(ListModbus.Text.Length \ 2), 4)
+        BoxMBAPlength.Text = ToHex(ListModbus.Text.Length \ 2, 4)
         Dim bytes() As Byte = TxtToarByte(BoxTransID.Text & BoxProtocID.Text & BoxMBAPlength.Text & ListModbus.Text)
         Horodate()
         Editeur.AppendText("<--: " & arByteToHexSpace(bytes) & vbCrLf)
